@@ -1,0 +1,49 @@
+Partial Class Form1
+    Inherits JK_Biblioteka_3_5.Form_Pusta
+
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents DGV_Lista_INW As System.Windows.Forms.DataGridView
+    Friend WithEvents DGV_Lista_Stref As System.Windows.Forms.DataGridView
+    Friend WithEvents DGV_Lista_Osob As System.Windows.Forms.DataGridView
+    Friend WithEvents DGV_Master As System.Windows.Forms.DataGridView
+    Friend WithEvents DGV_Inwent As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPage8 As System.Windows.Forms.TabPage
+    Friend WithEvents DGV_Kolektory As System.Windows.Forms.DataGridView
+    Friend WithEvents Button_Usun As System.Windows.Forms.Button
+    Friend WithEvents Button_Edytuj As System.Windows.Forms.Button
+    Friend WithEvents Button_Dodaj As System.Windows.Forms.Button
+    Friend WithEvents Button_Eksport As System.Windows.Forms.Button
+    Friend WithEvents Button_Import As System.Windows.Forms.Button
+    Friend WithEvents Button_Kopiuj As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label_Wybrana_Inw As System.Windows.Forms.Label
+    Friend WithEvents Button_Odswiez As System.Windows.Forms.Button
+    Friend WithEvents CheckBox_Archiwalne As System.Windows.Forms.CheckBox
+    Friend WithEvents Button_Drukuj_Raport1 As System.Windows.Forms.Button
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents TabPage9 As System.Windows.Forms.TabPage
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents DGV_DaneOgolne As System.Windows.Forms.DataGridView
+    Friend WithEvents DGV_DaneOgolne_Opis As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV_DaneOgolne_Wartosc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Button_Usun_Opcje As System.Windows.Forms.Button
+    Friend WithEvents ContextMenuStrip_Usun_Opcje As System.Windows.Forms.ContextMenuStrip
+End Class

@@ -1,0 +1,51 @@
+Partial Class Form1
+    Inherits JK_Biblioteka_3_5.Form_Pusta
+
+    Friend WithEvents TSMI_UsunOpcjePozycja As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMI_UsunOpcjeWszystkie As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button_SQL_Restore As System.Windows.Forms.Button
+    Friend WithEvents Button_SQL_BackUp As System.Windows.Forms.Button
+    Friend WithEvents Label_DataKopii As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents DGV_Kopia As System.Windows.Forms.DataGridView
+    Friend WithEvents DGV_Kopia_Nazwa As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV_Kopia_Data As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV_Kopia_Rozmiar As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Button_Drukuj_Raport2_1 As System.Windows.Forms.Button
+    Friend WithEvents Button_Drukuj_Raport2 As System.Windows.Forms.Button
+    Friend WithEvents Button_Drukuj_Raport31 As System.Windows.Forms.Button
+    Friend WithEvents Button_Drukuj4 As System.Windows.Forms.Button
+    Friend WithEvents Timer_Odswiez As System.Windows.Forms.Timer
+    Friend WithEvents Button_Drukuj_Raport32_1 As System.Windows.Forms.Button
+    Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents Button_Drukuj_Raport21_1 As System.Windows.Forms.Button
+    Friend WithEvents Button_Drukuj_Raport22_1 As System.Windows.Forms.Button
+    Friend WithEvents Button_Drukuj_Raport2x As System.Windows.Forms.Button
+    Friend WithEvents TSMI_UsunOpcjeZaznaczone As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckBox_Odswiezanie As System.Windows.Forms.CheckBox
+    Friend WithEvents Button_checkall As System.Windows.Forms.Button
+    Friend WithEvents Button_uncheckall As System.Windows.Forms.Button
+    Friend WithEvents TSMI_UsunOpcjeCalkowicie As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DGV_Lista_INW_Archiwalny As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents DGV_Lista_INW_ID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV_Lista_INW_Kod As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV_Lista_INW_Firma As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV_Lista_INW_Adres As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV_Lista_INW_Data As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV_Lista_INW_Status As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV_Lista_INW_DataZamkniecia As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CheckBox_TOP100 As System.Windows.Forms.CheckBox
+    Public WithEvents TextBox_Filtruj As System.Windows.Forms.TextBox
+    Public WithEvents Button_Filtruj As System.Windows.Forms.Button
+    Public WithEvents Button_FiltrujKsuj As System.Windows.Forms.Button
+    Friend WithEvents Button_Drukuj_Raport2_2 As System.Windows.Forms.Button
+    Friend WithEvents Button_Drukuj_Raport_CALVIRIX_3 As System.Windows.Forms.Button
+    Friend WithEvents Button_Drukuj_Raport_CALVIRIX_2 As System.Windows.Forms.Button
+    Friend WithEvents Button_Drukuj_Raport2_1_1 As System.Windows.Forms.Button
+    Friend WithEvents Button_Drukuj_Raport2_1_2 As System.Windows.Forms.Button
+    Friend WithEvents Button_Drukuj51_1 As System.Windows.Forms.Button
+    Friend WithEvents Button_Drukuj_Raport2_1Kz As System.Windows.Forms.Button
+    Friend WithEvents Button_Drukuj_Raport2_1Kn As System.Windows.Forms.Button
+End Class
