@@ -63,6 +63,15 @@ Partial Public Class Form1
         If Me.Tag = False Then End
     End Sub
 
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        footer_DGV_Master = New JK_DGV_Header_Footer_Class.JK_DGV_Header_Footer(DGV_Master)
+        footer_DGV_Inwent = New JK_DGV_Header_Footer_Class.JK_DGV_Header_Footer(DGV_Inwent)
+        footer_DGV_Kontrolny = New JK_DGV_Header_Footer_Class.JK_DGV_Header_Footer(DGV_Kontrolny)
+        footer_DGV_Lista_Osob = New JK_DGV_Header_Footer_Class.JK_DGV_Header_Footer(DGV_Lista_Osob)
+        footer_DGV_Lista_Stref = New JK_DGV_Header_Footer_Class.JK_DGV_Header_Footer(DGV_Lista_Stref)
+        _load = False
+    End Sub
+
     Private Sub Button_Import_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Import.Click
         ' Each case is tied to the tab's position in TabControl1, so reordering tabs changes which
         ' import runs. Tabs 1, 7 and 8 make the button do nothing.
