@@ -38,7 +38,7 @@ Partial Public Class Form1
                     ' Only rows whose check cell holds True are archived. Rows never ticked are
                     ' skipped.
                     If _wiersz.Cells("DGV_Lista_Stref_Check").Value = True Then
-                        Tabela_WykonajPolecenie("Update INWS set INWS_Archiwalny =1  WHERE INWS_ID = " & _wiersz.Cells("DGV_Master_ID").Value)
+                        Tabela_WykonajPolecenie("Update INWS set INWS_Archiwalny =1  WHERE INWS_ID = " & _wiersz.Cells("DGV_Lista_Stref_ID").Value)
                     End If
                 Next
                 ' The grid is refreshed once after the loop, so the row collection is not rebuilt
@@ -257,12 +257,12 @@ Partial Public Class Form1
         Drukuj_Raport("Raport2_2.rpt", "{INW.INW_Archiwalny}=False and {INWE.INWE_Archiwalny}=false and totext({INW.INW_Kod})=totext(" & _Lista_Inw_KOD & ") and totext({INWE.INWE_INW_Kod})=totext(" & _Lista_Inw_KOD & ")")
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport_CALVIRIX_3.Click
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport_CALVIRIX_3.Click, Button_Drukuj_Raport_LPP_3.Click
         Drukuj_Raport("Raport_CALVIRIX_3.rpt", "{INW.INW_Archiwalny}=False and {INWE.INWE_Archiwalny}=false and totext({INW.INW_Kod})=totext(" & _Lista_Inw_KOD & ") and totext({INWE.INWE_INW_Kod})=totext(" & _Lista_Inw_KOD & ")")
 
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport_CALVIRIX_2.Click
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport_CALVIRIX_2.Click, Button_Drukuj_Raport_LPP_2.Click
         Drukuj_Raport("Raport_CALVIRIX_2.rpt", "{INW.INW_Archiwalny}=False and {INWE.INWE_Archiwalny}=false and totext({INW.INW_Kod})=totext(" & _Lista_Inw_KOD & ") and totext({INWE.INWE_INW_Kod})=totext(" & _Lista_Inw_KOD & ")")
 
     End Sub
@@ -338,7 +338,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport6.Click
-
+        Dim _tabela_parametry As New ArrayList
+        _tabela_parametry.Add(New String() {"JK_Tytul", "Raport kategorii", Nothing})
+        Drukuj_Raport("Raport6.rpt", "{INW.INW_Archiwalny}=False and {INWE.INWE_Archiwalny}=false and totext({INW.INW_Kod})=totext(" & _Lista_Inw_KOD & ") and totext({INWE.INWE_INW_Kod})=totext(" & _Lista_Inw_KOD & ")", _tabela_parametry)
     End Sub
 
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1Kn2.Click

@@ -52,8 +52,8 @@ Public Class Form_Master
         _load = False
     End Sub
 
-    Dim pom11 As Object
-    Dim pom22 As Object
+    Dim pom11 As Object = 0
+    Dim pom22 As Object = 0
 
     Private Sub Button_Zapisz_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Zapisz.Click
         Dim id As Integer

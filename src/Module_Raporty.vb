@@ -26,7 +26,7 @@ Module Module_Raporty
                 _Form.Button_Drukuj_Raport2_2.Visible = True
                 _Form.Button_Drukuj_Raport2.Visible = True
                 _Form.Button_Drukuj_Raport2x.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_3.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_3.Visible = True
                 _Form.Button_Drukuj4.Visible = True
 
 
@@ -37,7 +37,7 @@ Module Module_Raporty
 
                 _Form.Button_Drukuj_Raport21_1.Visible = True
                 _Form.Button_Drukuj_Raport22_1.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_2.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_2.Visible = True
 
                 ' These six buttons are always shown together with the rest. No branch turns on
                 ' any of them alone.
@@ -58,7 +58,7 @@ Module Module_Raporty
                 _Form.Button_Drukuj_Raport2_2.Visible = True
                 _Form.Button_Drukuj_Raport2.Visible = True
                 _Form.Button_Drukuj_Raport2x.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_3.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_3.Visible = True
                 _Form.Button_Drukuj4.Visible = True
 
 
@@ -69,7 +69,7 @@ Module Module_Raporty
 
                 _Form.Button_Drukuj_Raport21_1.Visible = True
                 _Form.Button_Drukuj_Raport22_1.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_2.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_2.Visible = True
 
                 _Form.Button_Drukuj_Raport2_1Kz.Visible = True
                 _Form.Button_Drukuj_Raport2_1Kn.Visible = True
@@ -88,7 +88,7 @@ Module Module_Raporty
                 _Form.Button_Drukuj_Raport2_2.Visible = True
                 _Form.Button_Drukuj_Raport2.Visible = True
                 _Form.Button_Drukuj_Raport2x.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_3.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_3.Visible = True
                 _Form.Button_Drukuj4.Visible = True
 
 
@@ -99,7 +99,7 @@ Module Module_Raporty
 
                 _Form.Button_Drukuj_Raport21_1.Visible = True
                 _Form.Button_Drukuj_Raport22_1.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_2.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_2.Visible = True
 
                 _Form.Button_Drukuj_Raport2_1Kz.Visible = True
                 _Form.Button_Drukuj_Raport2_1Kn.Visible = True
@@ -120,7 +120,7 @@ Module Module_Raporty
                 _Form.Button_Drukuj_Raport2_2.Visible = True
                 _Form.Button_Drukuj_Raport2.Visible = True
                 _Form.Button_Drukuj_Raport2x.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_3.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_3.Visible = True
                 _Form.Button_Drukuj4.Visible = True
 
 
@@ -131,7 +131,7 @@ Module Module_Raporty
 
                 _Form.Button_Drukuj_Raport21_1.Visible = True
                 _Form.Button_Drukuj_Raport22_1.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_2.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_2.Visible = True
 
                 _Form.Button_Drukuj_Raport2_1Kz.Visible = True
                 _Form.Button_Drukuj_Raport2_1Kn.Visible = True
@@ -151,7 +151,7 @@ Module Module_Raporty
                 _Form.Button_Drukuj_Raport2_2.Visible = True
                 _Form.Button_Drukuj_Raport2.Visible = True
                 _Form.Button_Drukuj_Raport2x.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_3.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_3.Visible = True
                 _Form.Button_Drukuj4.Visible = True
 
 
@@ -162,7 +162,7 @@ Module Module_Raporty
 
                 _Form.Button_Drukuj_Raport21_1.Visible = True
                 _Form.Button_Drukuj_Raport22_1.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_2.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_2.Visible = True
 
                 _Form.Button_Drukuj_Raport2_1Kz.Visible = True
                 _Form.Button_Drukuj_Raport2_1Kn.Visible = True
@@ -183,7 +183,7 @@ Module Module_Raporty
                 _Form.Button_Drukuj_Raport2_2.Visible = True
                 _Form.Button_Drukuj_Raport2.Visible = True
                 _Form.Button_Drukuj_Raport2x.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_3.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_3.Visible = True
                 _Form.Button_Drukuj4.Visible = True
 
 
@@ -194,7 +194,7 @@ Module Module_Raporty
 
                 _Form.Button_Drukuj_Raport21_1.Visible = True
                 _Form.Button_Drukuj_Raport22_1.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_2.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_2.Visible = True
 
                 _Form.Button_Drukuj_Raport2_1Kz.Visible = True
                 _Form.Button_Drukuj_Raport2_1Kn.Visible = True
@@ -214,7 +214,7 @@ Module Module_Raporty
                 _Form.Button_Drukuj_Raport2_2.Visible = True
                 _Form.Button_Drukuj_Raport2.Visible = True
                 _Form.Button_Drukuj_Raport2x.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_3.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_3.Visible = True
                 _Form.Button_Drukuj4.Visible = True
 
 
@@ -225,7 +225,7 @@ Module Module_Raporty
 
                 _Form.Button_Drukuj_Raport21_1.Visible = True
                 _Form.Button_Drukuj_Raport22_1.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_2.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_2.Visible = True
 
                 _Form.Button_Drukuj_Raport2_1Kz.Visible = True
                 _Form.Button_Drukuj_Raport2_1Kn.Visible = True
@@ -245,7 +245,7 @@ Module Module_Raporty
                 _Form.Button_Drukuj_Raport2_2.Visible = True
                 _Form.Button_Drukuj_Raport2.Visible = True
                 _Form.Button_Drukuj_Raport2x.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_3.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_3.Visible = True
                 _Form.Button_Drukuj4.Visible = True
 
 
@@ -256,7 +256,7 @@ Module Module_Raporty
 
                 _Form.Button_Drukuj_Raport21_1.Visible = True
                 _Form.Button_Drukuj_Raport22_1.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_2.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_2.Visible = True
 
                 _Form.Button_Drukuj_Raport2_1Kz.Visible = True
                 _Form.Button_Drukuj_Raport2_1Kn.Visible = True
@@ -277,7 +277,7 @@ Module Module_Raporty
                 _Form.Button_Drukuj_Raport2_2.Visible = True
                 _Form.Button_Drukuj_Raport2.Visible = True
                 _Form.Button_Drukuj_Raport2x.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_3.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_3.Visible = True
                 _Form.Button_Drukuj4.Visible = True
 
 
@@ -288,7 +288,7 @@ Module Module_Raporty
 
                 _Form.Button_Drukuj_Raport21_1.Visible = True
                 _Form.Button_Drukuj_Raport22_1.Visible = True
-                _Form.Button_Drukuj_Raport_LPP_2.Visible = True
+                _Form.Button_Drukuj_Raport_CALVIRIX_2.Visible = True
 
                 _Form.Button_Drukuj_Raport2_1Kz.Visible = True
                 _Form.Button_Drukuj_Raport2_1Kn.Visible = True

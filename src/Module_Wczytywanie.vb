@@ -116,7 +116,7 @@ Module Module_Wczytywanie
                                     ' L is 1 only on the first line, so the store number comes
                                     ' from that line's first field alone.
                                     If L = 1 Then
-                                        JK_Rejestry.Rejestr_Zapisz("Numer sklepu LPP", t(0))
+                                        JK_Rejestry.Rejestr_Zapisz("Numer sklepu CALVIRIX", t(0))
                                     End If
 
                                     _TAB_NewRow(L, t(2), t(1), t(3), t(5), t(6), CStr(L), CStr(L), t(1), "1900-01-01", "1900-01-01", CStr(0), "", _Form)

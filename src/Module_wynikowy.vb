@@ -10,7 +10,7 @@ Module Module_wynikowy
 
                 zapisz_wynikowy_ZALRODEX()
 
-            Case "Plik plu.dat", "Plik TXT (Synemex)"
+            Case "Plik plu.dat", "Plik TXT (Greenpoint)"
 
                 zapisz_wynikowy_GREEN()
 
@@ -22,12 +22,12 @@ Module Module_wynikowy
 
                 zapisz_wynikowy_ETOS()
 
-            Case "Plik stanów TXT (DrataNix)"
+            Case "Plik stanów TXT (EuroApteka)"
 
                 zapisz_wynikowy_DrataNix()
 
 
-            Case "SolneNix"
+            Case "Piotr i Paweł"
 
                 zapisz_wynikowy_Piotr_i_Pawel()
 
@@ -35,7 +35,7 @@ Module Module_wynikowy
 
                 zapisz_wynikowy_Smyk()
 
-            Case "Plik towarowy (TalviNex)"
+            Case "Plik towarowy (ProfiLab)"
 
                 zapisz_wynikowy_TalviNex()
 
@@ -43,11 +43,11 @@ Module Module_wynikowy
 
                 zapisz_wynikowy_Szachownica()
 
-            Case "Plik towarowy (LorveNex)"
+            Case "Plik towarowy (Prima Moda)"
 
                 zapisz_wynikowy_LorveNex()
 
-            Case "Plik towarowy (LANMETRO)"
+            Case "Plik towarowy (EWTEX)"
 
                 zapisz_wynikowy_LANMETRO()
 
@@ -539,7 +539,7 @@ Module Module_wynikowy
         ' taken as pieces unchanged. A missing master quantity counts as 0.
         moj_select = "MIN(ISNULL(INWM.INWM_Ilosc, 0)) AS INWM_Ilosc, SUM(INWE.INWE_Ilosc) AS INWE_Ilosc, INWE.INWE_KOD2, ISNULL(MIN(INWM.INWM_Ilosc_OPK), 1)  AS INWM_Ilosc_OPK"
         moj_from = "INWM RIGHT OUTER JOIN INWE ON INWM.INWM_KOD2 = INWE.INWE_KOD2"
-        moj_where = "(NOT (INWE.INWE_Archiwalny = 1) OR INWE.INWE_Archiwalny IS NULL) AND (INWE.INWE_INW_Kod = 1) AND (NOT (INWM.INWM_Archiwalny = 1) OR INWM.INWM_Archiwalny IS NULL) GROUP BY INWE.INWE_KOD2"
+        moj_where = "(NOT (INWE.INWE_Archiwalny = 1) OR INWE.INWE_Archiwalny IS NULL) AND (INWE.INWE_INW_Kod = " & _Lista_Inw_KOD & ") AND (NOT (INWM.INWM_Archiwalny = 1) OR INWM.INWM_Archiwalny IS NULL) GROUP BY INWE.INWE_KOD2"
         w = 0
         Dim pozostalo As Integer
         Dim DC1, iloma As Double
@@ -660,7 +660,7 @@ Module Module_wynikowy
 
         moj_select = "SUM(INWE.INWE_Ilosc) AS INWE_Ilosc, INWE.INWE_Strefa2, INWE.INWE_KOD2"
         moj_from = "INWE LEFT OUTER JOIN INWM ON INWE.INWE_KOD1 = INWM.INWM_KOD1 AND INWE.INWE_INW_Kod = INWM.INWM_INW_Kod"
-        moj_where = "(NOT (INWE.INWE_Archiwalny = 1)) AND (INWE.INWE_INW_Kod = 1) AND (INWE.INWE_Skan_Po = N'kod1' OR INWE.INWE_Skan_Po = N'kod2') GROUP BY INWE.INWE_Strefa2, INWE.INWE_KOD2 "
+        moj_where = "(NOT (INWE.INWE_Archiwalny = 1)) AND (INWE.INWE_INW_Kod = " & _Lista_Inw_KOD & ") AND (INWE.INWE_Skan_Po = N'kod1' OR INWE.INWE_Skan_Po = N'kod2') GROUP BY INWE.INWE_Strefa2, INWE.INWE_KOD2 "
         moj_group = "INWE.INWE_Strefa2, INWE.INWE_KOD2"
         dt = Tabela_Select(moj_select, moj_from, moj_where, moj_group, False)
         licz1 = 0
