@@ -11,7 +11,15 @@ Public Module Aplikacja
     Public Form1 As BelroVio.Form1
     Public Katalog As String
 
+    Private ReadOnly Blokada As New Object
+
     Private Sub Start()
+        SyncLock Blokada
+            Uruchom()
+        End SyncLock
+    End Sub
+
+    Private Sub Uruchom()
         If Form1 IsNot Nothing Then Return
         Katalog = Path.Combine(Path.GetTempPath(), "belrovio" & DateTime.Now.Ticks)
         For Each f In {"kopie", "wyniki", "kolektory", "pliki"}
@@ -69,9 +77,9 @@ Public Module Aplikacja
     End Class
 
     ''' <summary>The open window of this type, waited for.</summary>
-    Public Function Okno(Of T As Form)() As T
+    Public Function Otwarte(Of T As Form)(Optional ByVal warunek As Func(Of T, Boolean) = Nothing) As T
         For i = 1 To 600
-            Dim f = UI(Function() Application.OpenForms.OfType(Of T).LastOrDefault(Function(x) x.Visible))
+            Dim f = UI(Function() Application.OpenForms.OfType(Of T).LastOrDefault(Function(x) x.Visible AndAlso (warunek Is Nothing OrElse warunek(x))))
             If f IsNot Nothing Then Return f
             Thread.Sleep(50)
         Next
@@ -80,7 +88,7 @@ Public Module Aplikacja
 
     ''' <summary>Answers the message window with button 1 or 2 and gives its text.</summary>
     Public Function Odpowiedz(Optional ByVal przycisk As Integer = 1) As String
-        Dim k = Okno(Of Form_Komunikat)()
+        Dim k = Otwarte(Of Form_Komunikat)()
         Return UI(Function()
                       Dim tekst = k.Label_Tekst.Text
                       If przycisk = 1 Then k.Button1.PerformClick() Else k.Button2.PerformClick()
@@ -90,12 +98,45 @@ Public Module Aplikacja
 
     ''' <summary>Picks a file in the open file dialog, as a user types its path and confirms.</summary>
     Public Sub Wybierz_Plik(ByVal plik As String)
-        Dim f = Okno(Of Form)()
+        Dim f = Otwarte(Of Form)(Function(x) x.GetType.Name = "DialogForm")
         UI(Sub()
-               Dim nazwa = f.Controls.Find("fileNameComboBox", True)
-               Dim pola = f.GetType.GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-               Throw New Exception(f.GetType.FullName & ": " & String.Join(",", pola.Select(Function(p) p.Name & ":" & p.FieldType.Name)))
+               f.Controls.OfType(Of ComboBox).First(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = plik
+               f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
            End Sub)
+    End Sub
+
+    ''' <summary>Clicks a button as a user; a click that opens windows goes through Zacznij.</summary>
+    Public Sub Klik(ByVal przycisk As Button)
+        UI(Sub() przycisk.PerformClick())
+    End Sub
+
+    ''' <summary>A new stock-take of this firm, selected in the list on tab 0; gives its code.</summary>
+    Public Function Nowa_Inwentaryzacja(ByVal firma As String, Optional ByVal status As String = "Nowa (nie rozpoczęta)") As Integer
+        Dim kod = UI(Function() CInt(JK_Null(Tabela_Select("max(INW_Kod)", "INW", "", "", False).Rows(0)(0), 0)) + 1)
+        UI(Sub() Tabela_Insert("INW", "INW_Kod, INW_Firma, INW_Adres, INW_DataRozp, INW_STATUS, INW_DataZak, INW_Archiwalny", kod & ",'" & firma & "','Adres','2026-01-01','" & status & "','2026-01-02',0", "INW_ID", "INW_ID", False))
+        Wybierz_Inwentaryzacje(kod)
+        Return kod
+    End Function
+
+    Public Sub Wybierz_Inwentaryzacje(ByVal kod As Integer)
+        Zakladka(0)
+        UI(Sub()
+               Form1.CheckBox_TOP100.Checked = False
+               Form1.TextBox_Filtruj.Text = ""
+               Form1.Button_Odswiez.PerformClick()
+               Dim wiersz = Form1.DGV_Lista_INW.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("DGV_Lista_INW_Kod").Value) = kod AndAlso Not CBool(r.Cells("DGV_Lista_INW_Archiwalny").Value))
+               Form1.DGV_Lista_INW.CurrentCell = wiersz.Cells("DGV_Lista_INW_Firma")
+           End Sub)
+    End Sub
+
+    ''' <summary>The values of one column of a grid, as shown.</summary>
+    Public Function Kolumna(ByVal dgv As DataGridView, ByVal nazwa As String) As List(Of String)
+        Return UI(Function() dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(nazwa).Value)).ToList)
+    End Function
+
+    ''' <summary>Makes row i of the grid the current one, as a user's click.</summary>
+    Public Sub Zaznacz(ByVal dgv As DataGridView, ByVal i As Integer)
+        UI(Sub() dgv.CurrentCell = dgv.Rows(i).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible))
     End Sub
 
     Public Sub Zakladka(ByVal indeks As Integer)
