@@ -31,6 +31,7 @@ Public Module Aplikacja
         Rejestr_Zapisz("Ścieżka do folderu plików dla kolektorów", Path.Combine(Katalog, "kolektory"))
         Dim gotowe As New ManualResetEvent(False)
         Dim watek As New Thread(Sub()
+                                    AddHandler Application.ThreadException, Sub(z, e) Bledy.Add(e.Exception)
                                     Form1 = BelroVio.My.MyProject.Forms.Form1
                                     Form1.Show()
                                     gotowe.Set()
@@ -42,14 +43,41 @@ Public Module Aplikacja
     End Sub
 
     Public Sub UI(ByVal akcja As Action)
-        Start()
-        Form1.Invoke(akcja)
+        UI(Function()
+               akcja()
+               Return True
+           End Function)
     End Sub
 
+    ''' <summary>Runs on the UI thread and waits at most a minute (a window left open would block it).</summary>
     Public Function UI(Of T)(ByVal f As Func(Of T)) As T
         Start()
-        Return DirectCast(Form1.Invoke(f), T)
+        If Not Form1.InvokeRequired Then Return f()
+        Dim blad As Exception = Nothing
+        Dim wynik = Form1.BeginInvoke(Function()
+                                          Try
+                                              Return f()
+                                          Catch ex As Exception
+                                              blad = ex
+                                              Return Nothing
+                                          End Try
+                                      End Function)
+        Assert.True(wynik.AsyncWaitHandle.WaitOne(60000), "okno programu czeka na odpowiedź")
+        Dim w = Form1.EndInvoke(wynik)
+        If blad IsNot Nothing Then Throw New Exception(blad.Message, blad)
+        Sprawdz_Bledy()
+        Return DirectCast(w, T)
     End Function
+
+    ''' <summary>An exception that the program's UI thread met outside the test's own calls.</summary>
+    Public ReadOnly Bledy As New List(Of Exception)
+
+    Friend Sub Sprawdz_Bledy()
+        If Bledy.Count = 0 Then Return
+        Dim ex = Bledy(0)
+        Bledy.Clear()
+        Throw New Exception("Błąd w programie: " & ex.Message, ex)
+    End Sub
 
     ''' <summary>Starts what a user does that opens windows; the returned Czynnosc waits for its end.</summary>
     Public Function Zacznij(ByVal akcja As Action) As Czynnosc
@@ -73,12 +101,13 @@ Public Module Aplikacja
         Public Sub Czekaj()
             Assert.True(Koniec.WaitOne(60000), "czynność nie skończyła się")
             If Blad IsNot Nothing Then Throw New Exception("Błąd czynności", Blad)
+            Sprawdz_Bledy()
         End Sub
     End Class
 
     ''' <summary>The open window of this type, waited for.</summary>
     Public Function Otwarte(Of T As Form)(Optional ByVal warunek As Func(Of T, Boolean) = Nothing) As T
-        For i = 1 To 600
+        For i = 1 To 300
             Dim f = UI(Function() Application.OpenForms.OfType(Of T).LastOrDefault(Function(x) x.Visible AndAlso (warunek Is Nothing OrElse warunek(x))))
             If f IsNot Nothing Then Return f
             Thread.Sleep(50)
@@ -143,6 +172,7 @@ Public Module Aplikacja
         UI(Sub()
                Form1.TabControl1.Focus()
                Form1.TabControl1.SelectedIndex = indeks
+               Form1.Button_Odswiez.PerformClick()
            End Sub)
     End Sub
 
