@@ -433,7 +433,7 @@ Module Module1
         _Where = IIf(_Form.CheckBox_Archiwalne.Checked = False, " (NOT (INWE_Archiwalny = 1))  and  (NOT (INWO_Archiwalny = 1))  and ", "") & " ( INWO_INW_Kod = " & Module1._Lista_Inw_KOD & " )   " & _Where & ""
 
         _txt2 = ""
-        _Form.footer_DGV_Lista_Osob.JK_DGV_Header_Footer_Oddaj_Filtr(True)
+        _txt2 = _Form.footer_DGV_Lista_Osob.JK_DGV_Header_Footer_Oddaj_Filtr(True)
         If _txt2.Trim <> "" Then
             _Where = " ( " & _txt2 & " ) " & JK_Czy_Puste(_Where, " and ", False)
         End If

@@ -179,4 +179,16 @@ Public Module Aplikacja
     Public Function Tabela(ByVal sql_select As String, ByVal sql_from As String, ByVal sql_where As String) As DataTable
         Return UI(Function() Tabela_Select(sql_select, sql_from, sql_where, "", False))
     End Function
+
+    ''' <summary>Copies the rows of the current tab from another stock-take (Form_Kopiuj).</summary>
+    Public Sub Kopiuj_Z(ByVal zrodlo As Integer)
+        Dim c = Zacznij(Sub() Form1.Button_Kopiuj.PerformClick())
+        Dim okno = Otwarte(Of Form_Kopiuj)()
+        UI(Sub()
+               Dim w = okno.DGV_Lista_INW.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("DGV_Lista_INW_Kod").Value) = zrodlo)
+               okno.DGV_Lista_INW.CurrentCell = w.Cells("DGV_Lista_INW_Firma")
+               okno.Button_Kopiuj.PerformClick()
+           End Sub)
+        c.Czekaj()
+    End Sub
 End Module
