@@ -68,7 +68,7 @@ Module Module_Wczytywanie
                                     ' "C:\dane\". The field named in the "Pole dodatkowe" registry
                                     ' value fills both INWM__ID_TOWARU and INWM_KOD2. This
                                     ' assignment replaces the template table.
-                                    ._TAB = Tabela_Select_DBFIV("ID_TOWARU as INWM__ID_TOWARU_wynik ,ID as INWM__ID, " & JK_Biblioteka_3_5.JK_Rejestry.Rejestr_Odczytaj("Pole dodatkowe").ToString.Trim & " as INWM__ID_TOWARU, KODKR_1 as INWM_KOD1, " & JK_Biblioteka_3_5.JK_Rejestry.Rejestr_Odczytaj("Pole dodatkowe").ToString.Trim & " as INWM_KOD2, NAZWA as INWM_Nazwa, ILAKT as INWM_Ilosc, CZLNT as INWM_Cena ,DATZK as INWM_DATA ,DATWZ as INWM_DATWZ, 0.00 as INWM_Ilosc_OPK, '' as INWM_P1 ", Mid(.OpenFileDialog1.SafeFileName, 1, InStrRev(.OpenFileDialog1.SafeFileName, ".") - 1), "", "", Mid(.OpenFileDialog1.FileName, 1, (InStrRev(.OpenFileDialog1.FileName, "\") - 0)))
+                                    ._TAB = Tabela_Select_DBFIV("ID_TOWARU as INWM__ID_TOWARU_wynik ,ID as INWM__ID, " & JK_Biblioteka_3_5.JK_Rejestry.Rejestr_Odczytaj("Pole dodatkowe").ToString.Trim & " as INWM__ID_TOWARU, KODKR_1 as INWM_KOD1, " & JK_Biblioteka_3_5.JK_Rejestry.Rejestr_Odczytaj("Pole dodatkowe").ToString.Trim & " as INWM_KOD2, NAZWA as INWM_Nazwa, ILAKT as INWM_Ilosc, CZLNT as INWM_Cena ,DATZK as INWM_DATA ,DATWZ as INWM_DATWZ, 0.00 as INWM_Ilosc_OPK, '' as INWM_P1 ", Mid(.OpenFileDialog1.SafeFileName, 1, InStrRev(.OpenFileDialog1.SafeFileName, ".") - 1), "", "", Mid(.OpenFileDialog1.FileName, 1, (InStrRev(.OpenFileDialog1.FileName, IO.Path.DirectorySeparatorChar) - 0)))
                                 End With
 
 

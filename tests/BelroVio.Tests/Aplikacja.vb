@@ -141,6 +141,15 @@ Public Module Aplikacja
 
     ''' <summary>A new stock-take of this firm, selected in the list on tab 0; gives its code.</summary>
     Public Function Nowa_Inwentaryzacja(ByVal firma As String, Optional ByVal status As String = "Nowa (nie rozpoczęta)") As Integer
+        For i = 1 To 5
+            Dim zostalo = UI(Function()
+                                 Dim okna = Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Form1 AndAlso f.Visible).ToList
+                                 okna.ForEach(Sub(f) If TypeOf f Is JK_Progres Then f.Hide() Else f.Close())
+                                 Return okna.Count
+                             End Function)
+            If zostalo = 0 Then Exit For
+            Thread.Sleep(100)
+        Next
         Dim kod = UI(Function() CInt(JK_Null(Tabela_Select("max(INW_Kod)", "INW", "", "", False).Rows(0)(0), 0)) + 1)
         UI(Sub() Tabela_Insert("INW", "INW_Kod, INW_Firma, INW_Adres, INW_DataRozp, INW_STATUS, INW_DataZak, INW_Archiwalny", kod & ",'" & firma & "','Adres','2026-01-01','" & status & "','2026-01-02',0", "INW_ID", "INW_ID", False))
         Wybierz_Inwentaryzacje(kod)

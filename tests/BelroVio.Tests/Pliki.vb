@@ -47,3 +47,37 @@ Public Module Pliki
         Return File.ReadAllLines(f.FullName)
     End Function
 End Module
+
+Public Module Pliki_DBF
+    ''' <summary>A dBase file: fields as "NAME:type:length" (C text, N number, D date yyyyMMdd).</summary>
+    Public Function Dbf(ByVal nazwa As String, ByVal pola As String(), ParamArray wiersze As String()()) As String
+        Dim opis = pola.Select(Function(p) p.Split(":"c)).ToList
+        Dim dlugosc = 1 + opis.Sum(Function(p) CInt(p(2)))
+        Dim m As New MemoryStream
+        Dim w As New BinaryWriter(m)
+        w.Write(New Byte() {4, 126, 1, 1})
+        w.Write(wiersze.Length)
+        w.Write(CShort(32 + 32 * opis.Count + 1))
+        w.Write(CShort(dlugosc))
+        w.Write(New Byte(19) {})
+        For Each p In opis
+            w.Write(Text.Encoding.ASCII.GetBytes(p(0).PadRight(11, Chr(0))))
+            w.Write(CByte(AscW(p(1))))
+            w.Write(New Byte(3) {})
+            w.Write(CByte(CInt(p(2))))
+            w.Write(New Byte(14) {})
+        Next
+        w.Write(CByte(&HD))
+        For Each r In wiersze
+            w.Write(CByte(AscW(" "c)))
+            For k = 0 To opis.Count - 1
+                Dim n = CInt(opis(k)(2))
+                w.Write(Text.Encoding.GetEncoding(1250).GetBytes(If(opis(k)(1) = "N", r(k).PadLeft(n), r(k).PadRight(n))))
+            Next
+        Next
+        w.Write(CByte(&H1A))
+        Dim sciezka = Path.Combine(Katalog, "pliki", nazwa)
+        File.WriteAllBytes(sciezka, m.ToArray)
+        Return sciezka
+    End Function
+End Module
