@@ -10,6 +10,7 @@ Imports System.Threading
 Public Module Aplikacja
     Public Form1 As BelroVio.Form1
     Public Katalog As String
+    Public Zakladka_Startowa As String
 
     Private ReadOnly Blokada As New Object
 
@@ -34,6 +35,7 @@ Public Module Aplikacja
                                     AddHandler Application.ThreadException, Sub(z, e) Bledy.Add(e.Exception)
                                     Form1 = BelroVio.My.MyProject.Forms.Form1
                                     Form1.Show()
+                                    Zakladka_Startowa = Form1.TabControl1.SelectedTab.Text
                                     gotowe.Set()
                                     Application.Run(Form1)
                                 End Sub) With {.IsBackground = True}
