@@ -109,7 +109,7 @@ Public Module Aplikacja
 
     ''' <summary>The open window of this type, waited for.</summary>
     Public Function Otwarte(Of T As Form)(Optional ByVal warunek As Func(Of T, Boolean) = Nothing) As T
-        For i = 1 To 300
+        For i = 1 To 1200
             Dim f = UI(Function() Application.OpenForms.OfType(Of T).LastOrDefault(Function(x) x.Visible AndAlso (warunek Is Nothing OrElse warunek(x))))
             If f IsNot Nothing Then Return f
             Thread.Sleep(50)

@@ -184,13 +184,13 @@ Public Class SkanyTests
     <Fact>
     Public Sub Import_skanow_z_arkusza_EuroApteka_dzieli_ilosc_przez_opakowanie_z_listy_master()
         Dim kod = Nowa_Inwentaryzacja("Skany EuroApteka")
-        Towar(kod, "8001", "/42", "10", "2026-01-01", opk:="4")
+        Towar(kod, "E" & kod, "/" & kod, "10", "2026-01-01", opk:="4")
         Zakladka(6)
-        Dim xlsx = Arkusz("euro.xlsx", "skany z komputera euro", {"line_id", "ean", "name", "quantity", "pack_amount"}, {"0042", "8001", "Syrop", 10, 1}, {"7", "8002", "Maść", 3, 1})
+        Dim xlsx = Arkusz("euro.xlsx", "skany z komputera euro", {"line_id", "ean", "name", "quantity", "pack_amount"}, {"00" & kod, "E" & kod, "Syrop", 10, 1}, {kod & "7", "F" & kod, "Maść", 3, 1})
         Dim c = Import_Skanow(True)
         Wybierz_Plik(xlsx)
         c.Czekaj()
-        Assert.Equal({"8001|/42|Syrop|2.5|KR_KOD|KOD2", "8002|/7|XLS - Maść|3| - | - "}, Skany(kod, "INWE_KOD1, INWE_KOD2, INWE_Nazwa, INWE_Ilosc, INWE_kr_kod, INWE_Skan_Po").Select(Function(s) s.Replace(",", ".")))
+        Assert.Equal({"E" & kod & "|/" & kod & "|Syrop|2.5|KR_KOD|KOD2", "F" & kod & "|/" & kod & "7|XLS - Maść|3| - | - "}, Skany(kod, "INWE_KOD1, INWE_KOD2, INWE_Nazwa, INWE_Ilosc, INWE_kr_kod, INWE_Skan_Po").Select(Function(s) s.Replace(",", ".")))
     End Sub
 
     <Fact>
