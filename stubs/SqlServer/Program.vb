@@ -178,7 +178,6 @@ Class Odpowiedz
     End Sub
 
     Public Sub Blad(tekst As String)
-        Dim m As New MemoryStream
         Dim tresc = Encoding.Unicode.GetBytes(tekst)
         Dane.WriteByte(&HAA)
         Pisz(BitConverter.GetBytes(CUShort(4 + 1 + 1 + 2 + tresc.Length + 1 + 1 + 4)))
