@@ -179,6 +179,14 @@ Public Module Aplikacja
         UI(Sub() dgv.CurrentCell = dgv.Rows(i).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible))
     End Sub
 
+    ''' <summary>Types the text in the filter box and clicks Filtruj.</summary>
+    Public Sub Filtruj(ByVal tekst As String)
+        UI(Sub()
+               Form1.TextBox_Filtruj.Text = tekst
+               Form1.Button_Filtruj.PerformClick()
+           End Sub)
+    End Sub
+
     Public Sub Zakladka(ByVal indeks As Integer)
         UI(Sub()
                Form1.TabControl1.Focus()

@@ -21,10 +21,7 @@ Public Class KolektoryTests
         Zapisz_Kolektor(Form1.Button_Dodaj, "K01", "Pierwszy")
         Zapisz_Kolektor(Form1.Button_Dodaj, "K02", "Drugi")
         Assert.Equal({"K01", "K02"}, Kolektory())
-        UI(Sub()
-               Form1.TextBox_Filtruj.Text = "02"
-               Form1.Button_Filtruj.PerformClick()
-           End Sub)
+        Filtruj("02")
         Assert.Equal({"K02"}, Kolektory())
         Klik(Form1.Button_FiltrujKsuj)
 

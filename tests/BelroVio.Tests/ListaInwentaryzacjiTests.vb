@@ -21,10 +21,7 @@ Public Class ListaInwentaryzacjiTests
         Dim kod = Nowa_Inwentaryzacja("Filtrowana Alfa")
         Nowa_Inwentaryzacja("Filtrowana Beta")
         UI(Sub() Tabela_WykonajPolecenie("update INW set INW_Archiwalny = 1 where INW_Kod = " & kod))
-        UI(Sub()
-               Form1.TextBox_Filtruj.Text = "Filtrowana"
-               Form1.Button_Filtruj.PerformClick()
-           End Sub)
+        Filtruj("Filtrowana")
         Assert.Equal({"Filtrowana Beta"}, Kolumna(Form1.DGV_Lista_INW, "DGV_Lista_INW_Firma"))
         UI(Sub() Form1.CheckBox_Archiwalne.Checked = True)
         Assert.Equal({"Filtrowana Beta", "Filtrowana Alfa"}, Kolumna(Form1.DGV_Lista_INW, "DGV_Lista_INW_Firma"))

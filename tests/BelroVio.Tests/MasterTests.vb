@@ -82,10 +82,7 @@ Public Class MasterTests
         Towar(kod, "5003")
         Zakladka(5)
         Assert.Equal({"4001", "4002", "5003"}, Kody())
-        UI(Sub()
-               Form1.TextBox_Filtruj.Text = "400"
-               Form1.Button_Filtruj.PerformClick()
-           End Sub)
+        Filtruj("400")
         Assert.Equal({"4001", "4002"}, Kody())
         UI(Sub()
                Form1.footer_DGV_Master.Rows(0).Cells("DGV_Master_KOD2").Value = "K4002"

@@ -32,10 +32,7 @@ Public Class SkanyTests
         Skan(kod, "1002", "2", strefa:="S00002")
         Zakladka(6)
         Assert.Equal({"1002", "1001"}, Kolumna(Form1.DGV_Inwent, "DGV_Inwent_KOD1"))
-        UI(Sub()
-               Form1.TextBox_Filtruj.Text = "S00002"
-               Form1.Button_Filtruj.PerformClick()
-           End Sub)
+        Filtruj("S00002")
         Assert.Equal({"1002"}, Kolumna(Form1.DGV_Inwent, "DGV_Inwent_KOD1"))
         UI(Sub()
                Form1.Button_FiltrujKsuj.PerformClick()

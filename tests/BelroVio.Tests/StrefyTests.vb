@@ -48,15 +48,9 @@ Public Class StrefyTests
         Assert.Equal(5.5, CDbl(ile(Strefy.IndexOf("S00004"))))
         Assert.Equal(0, CDbl(ile(Strefy.IndexOf("S00005"))))
 
-        UI(Sub()
-               Form1.TextBox_Filtruj.Text = "00006"
-               Form1.Button_Filtruj.PerformClick()
-           End Sub)
+        Filtruj("00006")
         Assert.Equal({"S00006"}, Strefy())
-        UI(Sub()
-               Form1.TextBox_Filtruj.Text = "@@SZTUK > 0 or @@kod = 'S00007'"
-               Form1.Button_Filtruj.PerformClick()
-           End Sub)
+        Filtruj("@@SZTUK > 0 or @@kod = 'S00007'")
         Assert.Equal({"S00007", "S00004"}, Strefy())
         UI(Sub()
                Form1.Button_FiltrujKsuj.PerformClick()
