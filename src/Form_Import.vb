@@ -72,7 +72,7 @@ Public Class Form_Import
                                     ROW.Item("INWM_DATA").ToString.Replace("'", "''") & "','" &
                                     ROW.Item("INWM_DATWZ").ToString.Replace("'", "''") & "'," &
                                     Liczba(ROW.Item("INWM__ID_TOWARU_wynik").ToString) & "," &
-                                    Liczba(ROW.Item("INWM_Ilosc_OPK").ToString) & ",'" &
+                                    Liczba(ROW.Item("INWM_Ilosc_OPK").ToString.Replace(",", ".")) & ",'" &
                                     ROW.Item("INWM_P1").ToString.Replace("'", "''") & "'"
             Else
                 WARTOSC = "" & _Lista_Inw_KOD & ",'" &
@@ -86,7 +86,7 @@ Public Class Form_Import
                                     ROW.Item("INWM_DATA").ToString.Replace("'", "''") & "','" &
                                     ROW.Item("INWM_DATWZ").ToString.Replace("'", "''") & "'," &
                                     Liczba(ROW.Item("INWM__ID_TOWARU_wynik").ToString) & "," &
-                                    Liczba(ROW.Item("INWM_Ilosc_OPK").ToString) & ",'" &
+                                    Liczba(ROW.Item("INWM_Ilosc_OPK").ToString.Replace(",", ".")) & ",'" &
                                     ROW.Item("INWM_P1").ToString.Replace("'", "''") & "'"
             End If
             Call JK_Biblioteka_3_5.Module_JK_Tabele.Tabela_Insert("INWM", "INWM_INW_Kod, INWM_KOD1, INWM_KOD2, INWM_Nazwa, INWM_Ilosc, INWM_Cena, INWM_Archiwalny, INWM__ID, INWM__ID_TOWARU, INWM_DATA , INWM_DATWZ, INWM__ID_TOWARU_wynik, INWM_Ilosc_OPK , INWM_P1", WARTOSC, "INWM_ID", "INWM_ID", False)

@@ -23,19 +23,19 @@ Public Class MasterTests
     End Sub
 
     Public Shared ReadOnly Formaty As New TheoryData(Of String, String, String) From {
-        {"Plik RP....", "", "5900001|RP-7|Mąka RP|12,500|2026-02-03"},
-        {"Plik plu.dat", "5900002;Mleko;10;2.5;M2", "5900002|M2|Mleko|10,000|1900-01-01"},
-        {"Plik TXT (Greenpoint)", "5900003;x;3.10;x;x;G3;Chleb;x;7", "5900003|G3|Chleb|7,000|1900-01-01"},
-        {"Plik stock.txt", "77;S4;5900004;Ser;x;4;9.99", "5900004|S4|Ser|4,000|1900-01-01"},
-        {"Plik towarowy TXT (Etos)", "5900005;Żurek", "5900005|5900005|Żurek|0,000|1900-01-01"},
-        {"Plik stanów TXT (Etos)", "5900006;Śledź;3", "5900006|5900006|Śledź|3,000|1900-01-01"},
-        {"Plik stanów TXT (EuroApteka)", "x;Syrop;/15;5900007;x;4;2;2026-04-05", "5900007|/15|Syrop|2,000|2026-04-05"},
-        {"Piotr i Paweł", "Kawa;5900008", "5900008|5900008|Kawa|0,000|1900-01-01"},
-        {"Plik towarowy (Smyk)", "51;Miś;5900009;SM9;19.99", "5900009|SM9|Miś|0,000|1900-01-01"},
-        {"Plik towarowy (ProfiLab)", "Odczynnik;5900010", "5900010|5900010|Odczynnik|0,000|1900-01-01"},
-        {"Plik towarowy (Szachownica)", "", "5900011|SZ11|Koszula|6,000|1900-01-01"},
-        {"Plik towarowy (Prima Moda)", """PM12"";""Sukienka"";""5900012""", "5900012|PM12|Sukienka|0,000|1900-01-01"},
-        {"Plik towarowy (EWTEX)", "", "5900013|EW13|Kurtka|0,000|1900-01-01"}}
+        {"Plik RP....", "", "5900001|RP-7|Mąka RP|12,500|2026-02-03|0"},
+        {"Plik plu.dat", "5900002;Mleko;10;2.5;M2", "5900002|M2|Mleko|10,000|1900-01-01|0"},
+        {"Plik TXT (Greenpoint)", "5900003;x;3.10;x;x;G3;Chleb;x;7", "5900003|G3|Chleb|7,000|1900-01-01|0"},
+        {"Plik stock.txt", "77;S4;5900004;Ser;x;4;9.99", "5900004|S4|Ser|4,000|1900-01-01|0"},
+        {"Plik towarowy TXT (Etos)", "5900005;Żurek", "5900005|5900005|Żurek|0,000|1900-01-01|0"},
+        {"Plik stanów TXT (Etos)", "5900006;Śledź;3", "5900006|5900006|Śledź|3,000|1900-01-01|0"},
+        {"Plik stanów TXT (EuroApteka)", "x;Syrop;/15;5900007;x;4;2;2026-04-05", "5900007|/15|Syrop|2,000|2026-04-05|4"},
+        {"Piotr i Paweł", "Kawa;5900008", "5900008|5900008|Kawa|0,000|1900-01-01|0"},
+        {"Plik towarowy (Smyk)", "51;Miś;5900009;SM9;19.99", "5900009|SM9|Miś|0,000|1900-01-01|0"},
+        {"Plik towarowy (ProfiLab)", "Odczynnik;5900010", "5900010|5900010|Odczynnik|0,000|1900-01-01|0"},
+        {"Plik towarowy (Szachownica)", "", "5900011|SZ11|Koszula|6,000|1900-01-01|0"},
+        {"Plik towarowy (Prima Moda)", """PM12"";""Sukienka"";""5900012""", "5900012|PM12|Sukienka|0,000|1900-01-01|0"},
+        {"Plik towarowy (EWTEX)", "", "5900013|EW13|Kurtka|0,000|1900-01-01|0"}}
 
     <Theory, MemberData(NameOf(Formaty))>
     Public Sub Import_listy_master_w_kazdym_formacie(ByVal format As String, ByVal wiersz As String, ByVal oczekiwany As String)
@@ -56,8 +56,8 @@ Public Class MasterTests
                 plik = Pliki.Plik("master.txt", wiersz)
         End Select
         Importuj(format, plik)
-        Dim r = Tabela("INWM_KOD1, INWM_KOD2, INWM_Nazwa, INWM_Ilosc, INWM_DATA", "INWM", "INWM_INW_Kod = " & kod).Rows(0)
-        Assert.Equal(oczekiwany, String.Join("|", r(0), r(1), r(2), CDec(r(3)).ToString("0.000"), CDate(r(4)).ToString("yyyy-MM-dd")))
+        Dim r = Tabela("INWM_KOD1, INWM_KOD2, INWM_Nazwa, INWM_Ilosc, INWM_DATA, INWM_Ilosc_OPK", "INWM", "INWM_INW_Kod = " & kod).Rows(0)
+        Assert.Equal(oczekiwany, String.Join("|", r(0), r(1), r(2), CDec(r(3)).ToString("0.000"), CDate(r(4)).ToString("yyyy-MM-dd"), CDec(r(5)).ToString("0.###")))
         Assert.Equal(format, UI(Function() Odczytaj_INWC("Rodzaj danych MASTER")))
         Assert.Equal({CStr(r(0))}, Kody())
     End Sub
