@@ -90,7 +90,6 @@ Module Bazy
     Private Function Wykonaj(sesja As Sesja, polecenie As String, wynik As Odpowiedz) As Object
         Dim c = Polaczenie(sesja.Baza)
         Dim sqlite = Tlumacz.Przetlumacz(polecenie, Function(kol) TypKolumny(c, kol))
-        Dim tworzenie = Regex.Match(polecenie, "^\s*CREATE\s+TABLE\s+(?:\[?dbo\]?\.)?\[?(\w+)", RegexOptions.IgnoreCase)
         Using cmd As New SqliteCommand(sqlite, c)
             Using r = cmd.ExecuteReader()
                 If r.FieldCount = 0 Then
