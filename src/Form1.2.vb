@@ -69,6 +69,9 @@ Partial Public Class Form1
         footer_DGV_Kontrolny = New JK_DGV_Header_Footer_Class.JK_DGV_Header_Footer(DGV_Kontrolny)
         footer_DGV_Lista_Osob = New JK_DGV_Header_Footer_Class.JK_DGV_Header_Footer(DGV_Lista_Osob)
         footer_DGV_Lista_Stref = New JK_DGV_Header_Footer_Class.JK_DGV_Header_Footer(DGV_Lista_Stref)
+        For Each dgv In {DGV_Lista_INW, DGV_Kolektory, DGV_Lista_Stref, DGV_Lista_Osob, DGV_Master, DGV_Inwent, DGV_Kontrolny}
+            AddHandler dgv.DataBindingComplete, AddressOf DGV_Wlasny_Styl_Wierszy
+        Next
         _load = False
     End Sub
 

@@ -313,7 +313,8 @@ Partial Public Class Form1
         p_J_pola.Add(p_J_uwagi)
 
         ' Checkbox answers are passed as the text "1" or "0". The order is not sequential: w4
-        ' comes from CheckBox6, w5 from CheckBox7, w6 from CheckBox4 and w7 from CheckBox5.
+        ' comes from CheckBox6, w5 from CheckBox7, w6 from CheckBox4, w7 from CheckBox5 and w8 from
+        ' CheckBox8.
         Dim p_J_w1() As String = {"w1", IIf(CheckBox1.Checked, 1, 0), Nothing}
         p_J_pola.Add(p_J_w1)
 
@@ -335,7 +336,7 @@ Partial Public Class Form1
         Dim p_J_w7() As String = {"w7", IIf(CheckBox5.Checked, 1, 0), Nothing}
         p_J_pola.Add(p_J_w7)
 
-        Dim p_J_w8() As String = {"w8", IIf(CheckBox5.Checked, 1, 0), Nothing}
+        Dim p_J_w8() As String = {"w8", IIf(CheckBox8.Checked, 1, 0), Nothing}
         p_J_pola.Add(p_J_w8)
 
         Drukuj_Raport("Raport4.rpt", "{INWE.INWE_Archiwalny} = False and {INW.INW_Archiwalny}=False and totext({INW.INW_Kod})=totext(" & _Lista_Inw_KOD & ") ", p_J_pola, False)

@@ -68,11 +68,11 @@ Public Class Form_Master
         ' pom11 and pom22 carry the IDs over from the loaded row.
         id = Tabela_Insert("INWM", _
                             " INWM_INW_Kod, INWM_KOD1, INWM_KOD2, INWM_Nazwa, INWM_Ilosc, INWM_Cena, INWM_Archiwalny, INWM_DATA , INWM_DATWZ  ,INWM__ID ,INWM__ID_TOWARU", _
-                            "" & _Lista_Inw_KOD & ",'" & TextBox_EAN.Text.Replace("'", "''") & "','" & TextBox_EAN_dodatkowe.Text.Replace("'", "''") & "','" & TextBox_Nazwa.Text.Replace("'", "''") & "'," & NumericUpDown_Ilosc.Value.ToString.Replace(",", ".") & "," & NumericUpDown_Cena.Value.ToString.Replace(",", ".") & ",0,'" & Format(DateTimePicker1.Value, "yyyy-MM-dd") & "','" & Format(DateTimePicker2.Value, "yyyy-MM-dd") & "'," & pom11 & "," & pom22, "INWM_ID", "INWM_ID", False)
+                            "" & _Lista_Inw_KOD & ",'" & TextBox_EAN.Text.Replace("'", "''") & "','" & TextBox_EAN_dodatkowe.Text.Replace("'", "''") & "','" & TextBox_Nazwa.Text.Replace("'", "''") & "'," & NumericUpDown_Ilosc.Value.ToString.Replace(",", ".") & "," & NumericUpDown_Cena.Value.ToString.Replace(",", ".") & ",0,'" & Format(DateTimePicker1.Value, "yyyy-MM-dd") & "','" & Format(DateTimePicker2.Value, "yyyy-MM-dd") & "'," & pom11 & ",N'" & pom22.ToString.Replace("'", "''") & "'", "INWM_ID", "INWM_ID", False)
 
         ' Counted entries still point at the old record's ID. They are moved to the new ID here,
         ' so this must run after the insert has returned that ID.
-        Tabela_WykonajPolecenie("Update INWE set INWE__INWM_ID = " & id & " where INWE__INWM_ID = " & _Lista_Master_ID, False)
+        If _czy_Nowy_Master = False Then Tabela_WykonajPolecenie("Update INWE set INWE__INWM_ID = " & id & " where INWE__INWM_ID = " & _Lista_Master_ID, False)
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

@@ -20,6 +20,16 @@ Module Module1
     Public _Lista_Osob_ID As Int32 = -1
     Public _Lista_Kolektorow_ID As Int32 = -1
     Public _Lista_Stref_ID As Int32 = -1
+
+    ''' <summary>
+    ''' Gives each bound row its own copy of its style. Under Mono the rows made from a RowTemplate
+    ''' share one style object, so a RowPrePaint that colours one row would colour every row.
+    ''' </summary>
+    Public Sub DGV_Wlasny_Styl_Wierszy(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs)
+        For Each wiersz As DataGridViewRow In DirectCast(sender, DataGridView).Rows
+            wiersz.DefaultCellStyle = New DataGridViewCellStyle(wiersz.DefaultCellStyle)
+        Next
+    End Sub
     Public _Lista_Master_ID As Int32 = -1
 
     Public _status As New JK_Progres
@@ -281,7 +291,7 @@ Module Module1
         _Order = "Zgodnosc "
 
         _Select = "INWE_Strefa, IloscKK, IloscKB, Ilosc_E, CASE WHEN ilosc_e = 0 THEN 'brak zwykłego skanu' ELSE CASE WHEN Ilosc_E = IloscKK AND  Ilosc_E = IloscKb THEN 'zgodne KK i KB' WHEN Ilosc_E = IloscKK AND Ilosc_E <> IloscKb THEN 'zgodne KK' WHEN Ilosc_E <> IloscKK AND  Ilosc_E = IloscKb THEN 'zgodne KB' ELSE 'niezgodne' END END AS Zgodnosc"
-        _From = "(SELECT     INWE_Strefa, MAX(INWE_Strefa2) AS INWE_Strefa2, SUM(IloscKK) AS IloscKK, SUM(IloscKB) AS IloscKB, ISNULL(MAX(Ilosc_E), 0) AS Ilosc_E FROM          View_Kontrolny1 GROUP BY INWE_Strefa HAVING      (SUM(IloscKK) <> 0) OR (SUM(IloscKB) <> 0)) AS derivedtbl_1"
+        _From = "(SELECT     INWE_Strefa, MAX(INWE_Strefa2) AS INWE_Strefa2, SUM(IloscKK) AS IloscKK, SUM(IloscKB) AS IloscKB, ISNULL(MAX(Ilosc_E), 0) AS Ilosc_E FROM          View_Kontrolny1 WHERE INWE_INW_Kod = " & _Lista_Inw_KOD & " GROUP BY INWE_Strefa HAVING      (SUM(IloscKK) <> 0) OR (SUM(IloscKB) <> 0)) AS derivedtbl_1"
         _Where = _Where.Replace("Zgodnosc", "CASE WHEN ilosc_e = 0 THEN 'brak zwykłego skanu' ELSE CASE WHEN Ilosc_E = IloscKK AND  Ilosc_E = IloscKb THEN 'zgodne KK i KB' WHEN Ilosc_E = IloscKK AND Ilosc_E <> IloscKb THEN 'zgodne KK' WHEN Ilosc_E <> IloscKK AND  Ilosc_E = IloscKb THEN 'zgodne KB' ELSE 'niezgodne' END END")
         _Warunek &= "  "
         _dt = Tabela_Select(IIf(_Form.CheckBox_TOP100.Checked = True, " top (100) ", "") & _Select, _From, IIf(_Where.Trim <> "", _Where & " and ", "") & _Warunek, _Order, False)

@@ -107,12 +107,12 @@ Module Module_wynikowy
 
                     ' mindc keeps the share of the first, newest row. It is the base the surplus
                     ' is added to below.
-                    If mindc = 0 Then mindc = JK_MIN(i("INWE_Ilosc"), i1("INWM_Ilosc"))
+                    If mindc = 0 Then mindc = JK_MIN(i("INWE_Ilosc") - DC, i1("INWM_Ilosc"))
                     ' Commas become dots so the value stays a valid SQL number under a locale with
                     ' a decimal comma.
-                    Call Tabela_WykonajPolecenie(" INSERT INTO INWW ( INWW_IDKZAK, INWW_ILFAKT) VALUES (" & i1("INWM__ID") & "," & JK_MIN(i("INWE_Ilosc"), i1("INWM_Ilosc")).ToString.Replace(",", ".") & ")", False)
+                    Call Tabela_WykonajPolecenie(" INSERT INTO INWW ( INWW_IDKZAK, INWW_ILFAKT) VALUES (" & i1("INWM__ID") & "," & JK_MIN(i("INWE_Ilosc") - DC, i1("INWM_Ilosc")).ToString.Replace(",", ".") & ")", False)
 
-                    DC = DC + JK_MIN(i("INWE_Ilosc"), i1("INWM_Ilosc"))
+                    DC = DC + JK_MIN(i("INWE_Ilosc") - DC, i1("INWM_Ilosc"))
 
 
                 Next
@@ -538,7 +538,7 @@ Module Module_wynikowy
         ' INWM_Ilosc_OPK falls back to 1 when no master row matches, so the remainder is then
         ' taken as pieces unchanged. A missing master quantity counts as 0.
         moj_select = "MIN(ISNULL(INWM.INWM_Ilosc, 0)) AS INWM_Ilosc, SUM(INWE.INWE_Ilosc) AS INWE_Ilosc, INWE.INWE_KOD2, ISNULL(MIN(INWM.INWM_Ilosc_OPK), 1)  AS INWM_Ilosc_OPK"
-        moj_from = "INWM RIGHT OUTER JOIN INWE ON INWM.INWM_KOD2 = INWE.INWE_KOD2"
+        moj_from = "INWM RIGHT OUTER JOIN INWE ON INWM.INWM_KOD2 = INWE.INWE_KOD2 AND INWM.INWM_INW_Kod = INWE.INWE_INW_Kod AND INWM.INWM_Archiwalny = 0"
         moj_where = "(NOT (INWE.INWE_Archiwalny = 1) OR INWE.INWE_Archiwalny IS NULL) AND (INWE.INWE_INW_Kod = " & _Lista_Inw_KOD & ") AND (NOT (INWM.INWM_Archiwalny = 1) OR INWM.INWM_Archiwalny IS NULL) GROUP BY INWE.INWE_KOD2"
         w = 0
         Dim pozostalo As Integer
@@ -584,7 +584,7 @@ Module Module_wynikowy
         w = 0
         ' Second pass: master batches with no INWW2 row yet, i.e. never scanned, are recorded as
         ' fully missing.
-        dt = Tabela_Select("INWM_KOD2, INWM_Ilosc, INWM_Ilosc_OPK", "INWM", "(NOT EXISTS (SELECT INWW2_Partia FROM INWW2 WHERE (INWW2_Partia = INWM.INWM_KOD2)))", "", False)
+        dt = Tabela_Select("INWM_KOD2, INWM_Ilosc, INWM_Ilosc_OPK", "INWM", "(NOT EXISTS (SELECT INWW2_Partia FROM INWW2 WHERE (INWW2_Partia = INWM.INWM_KOD2))) AND (INWM_INW_Kod = " & _Lista_Inw_KOD & ") AND (NOT (INWM_Archiwalny = 1))", "", False)
 
         For Each i In dt.Rows
             w = w + 1

@@ -28,6 +28,7 @@ Public Class ListaInwentaryzacjiTests
         UI(Sub() Form1.DGV_Lista_INW.Refresh())
         Assert.Equal(Drawing.Color.Gray, UI(Function() Form1.DGV_Lista_INW.Rows(1).DefaultCellStyle.ForeColor))
         Assert.True(UI(Function() Form1.DGV_Lista_INW.Rows(1).DefaultCellStyle.Font.Strikeout))
+        Assert.NotEqual(Drawing.Color.Gray, UI(Function() Form1.DGV_Lista_INW.Rows(0).DefaultCellStyle.ForeColor))
         UI(Sub() Form1.CheckBox_Archiwalne.Checked = False)
     End Sub
 

@@ -106,17 +106,21 @@ Public Class MasterTests
     End Sub
 
     <Fact>
-    Public Sub Dodanie_i_edycja_towaru_przenosi_skany_na_nowy_wiersz()
+    Public Sub Edycja_towaru_przenosi_skany_na_nowy_wiersz_a_dodanie_ich_nie_rusza()
         Dim kod = Nowa_Inwentaryzacja("Master edycja")
-        Zakladka(5)
-        Zapisz_Towar(Form1.Button_Dodaj, "6001", "Nowy towar", 5)
+        UI(Sub() Tabela_Insert("INWM", "INWM_INW_Kod, INWM_KOD1, INWM_Nazwa, INWM_Ilosc, INWM__ID, INWM__ID_TOWARU", kod & ",'6001','Towar z pliku',5,11,'PLU-11'", "INWM_ID", "INWM_ID", False))
         Dim stary = CInt(Tabela("INWM_ID", "INWM", "INWM_INW_Kod = " & kod).Rows(0)(0))
         UI(Sub() Tabela_Insert("INWE", "INWE_INW_Kod, INWE_KOD1, INWE_Ilosc, INWE__INWM_ID", kod & ",'6001',1," & stary, "INWE_ID", "INWE_ID", False))
+        Zakladka(5)
         Zaznacz(Form1.DGV_Master, 0)
         Zapisz_Towar(Form1.Button_Edytuj, "6001", "Poprawiony towar", 7)
-        Dim nowy = Tabela("INWM_ID, INWM_Nazwa, INWM_Ilosc", "INWM", "INWM_INW_Kod = " & kod & " and INWM_Archiwalny = 0").Rows(0)
+        Dim nowy = Tabela("INWM_ID, INWM_Nazwa, INWM_Ilosc, INWM__ID_TOWARU", "INWM", "INWM_INW_Kod = " & kod & " and INWM_Archiwalny = 0").Rows(0)
         Assert.Equal("Poprawiony towar", nowy("INWM_Nazwa"))
         Assert.Equal(7D, CDec(nowy("INWM_Ilosc")))
+        Assert.Equal("PLU-11", nowy("INWM__ID_TOWARU"))
+        Zaznacz(Form1.DGV_Master, 0)
+        Zapisz_Towar(Form1.Button_Dodaj, "6002", "Nowy towar", 5)
+        Assert.Equal({"6001", "6002"}, Kody())
         Assert.Equal(nowy("INWM_ID"), Tabela("INWE__INWM_ID", "INWE", "INWE_INW_Kod = " & kod).Rows(0)(0))
     End Sub
 

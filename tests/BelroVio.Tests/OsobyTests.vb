@@ -16,6 +16,8 @@ Public Class OsobyTests
         Skan(kod, "Nowak", "S00001", "2026-03-01 09:00:00")
         Skan(kod, "Nowak", "S00002", "2026-03-01 10:30:00")
         Skan(kod, "Nowak", "S00002", "2026-03-01 10:40:00")
+        Skan(kod, "Kowal", "S00003", "2026-03-01 11:00:00")
+        UI(Sub() Tabela_WykonajPolecenie("update INWE set INWE_Archiwalny = 1 where INWE_Osoba = 'Kowal'", False))
         Zakladka(4)
         Assert.Equal({"Kowal", "Nowak"}, Kolumna(Form1.DGV_Lista_Osob, "DGV_Lista_Osob_Nazwisko"))
         Assert.Equal({"0", "4"}, Kolumna(Form1.DGV_Lista_Osob, "DGV_Lista_Osob_skanow"))

@@ -32,6 +32,9 @@ Public Class RaportyTests
                Tabela_Insert("INWM", "INWM_INW_Kod, INWM_KOD1, INWM_Ilosc, INWM_DATA, INWM__ID", kod & ",'R1',4,'2026-01-01',301", "INWM_ID", "INWM_ID", False)
                Tabela_Insert("INWM", "INWM_INW_Kod, INWM_KOD1, INWM_Ilosc, INWM_DATA, INWM__ID", kod & ",'R1',3,'2026-02-01',302", "INWM_ID", "INWM_ID", False)
                Tabela_Insert("INWE", "INWE_INW_Kod, INWE_KOD1, INWE_Ilosc", kod & ",'R1',10", "INWE_ID", "INWE_ID", False)
+               Tabela_Insert("INWM", "INWM_INW_Kod, INWM_KOD1, INWM_Ilosc, INWM_DATA, INWM__ID", kod & ",'R2',2,'2026-01-01',303", "INWM_ID", "INWM_ID", False)
+               Tabela_Insert("INWM", "INWM_INW_Kod, INWM_KOD1, INWM_Ilosc, INWM_DATA, INWM__ID", kod & ",'R2',6,'2026-02-01',304", "INWM_ID", "INWM_ID", False)
+               Tabela_Insert("INWE", "INWE_INW_Kod, INWE_KOD1, INWE_Ilosc", kod & ",'R2',2", "INWE_ID", "INWE_ID", False)
                Rejestr_Zapisz("Raport różnic bez rozbicia <Tak/Nie>", "Tak")
                Zapisz_INWC("Rodzaj danych MASTER", "Plik RP....")
            End Sub)
@@ -39,7 +42,7 @@ Public Class RaportyTests
         Klik(Form1.Button_Drukuj_Raport32_1)
         Assert.Contains("{INWM.INWM_INW_Kod}=" & kod, Raport("Raport32_2.rpt"))
         Dim inww = Tabela("INWW_IDKZAK, INWW_ILFAKT", "INWW", "1=1 order by INWW_IDKZAK").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "=" & CDec(r(1)).ToString("0.###"))
-        Assert.Equal({"301=4", "302=6"}, inww)
+        Assert.Equal({"301=4", "302=6", "303=0", "304=2"}, inww)
     End Sub
 
     <Fact>
@@ -75,10 +78,12 @@ Public Class RaportyTests
                Form1.TextBox1.Text = "Bez uwag"
                Form1.CheckBox1.Checked = True
                Form1.CheckBox2.Checked = False
+               Form1.CheckBox5.Checked = False
+               Form1.CheckBox8.Checked = True
                Form1.Button_Drukuj_Raport_Protokol.PerformClick()
            End Sub)
         Dim tekst = Raport("Raport4.rpt")
-        For Each p In {"data = 2026-04-01", "uwagi = Bez uwag", "w1 = 1", "w2 = 0"}
+        For Each p In {"data = 2026-04-01", "uwagi = Bez uwag", "w1 = 1", "w2 = 0", "w7 = 0", "w8 = 1"}
             Assert.Contains(p, tekst)
         Next
     End Sub

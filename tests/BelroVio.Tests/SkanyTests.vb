@@ -222,6 +222,7 @@ Public Class SkanyTests
         Dim kod = Nowa_Inwentaryzacja("Wynik " & format)
         Dim kod1 = "59" & kod.ToString("0000")
         Towar(kod, kod1, "P" & kod1, "3", "2026-01-01")
+        Towar(-kod, kod1, "P" & kod1, "1", "2025-01-01")
         Skan(kod, kod1, "5")
         UI(Sub()
                Zapisz_INWC("Rodzaj danych MASTER", format)
@@ -233,6 +234,6 @@ Public Class SkanyTests
         c.Czekaj()
         Dim plik = New DirectoryInfo(Path.Combine(Katalog, "wyniki")).GetFiles("Inw_" & kod & "_*." & rozszerzenie).Where(Function(f) Not f.Name.Contains("kontrolny")).Single
         Dim oczekiwane = String.Format(oczekiwany, kod1).Split("§"c)
-        Assert.Equal(oczekiwane, File.ReadAllLines(plik.FullName).Take(oczekiwane.Length))
+        Assert.Equal(oczekiwane, File.ReadAllLines(plik.FullName))
     End Sub
 End Class
