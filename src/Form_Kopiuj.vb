@@ -8,7 +8,6 @@ Public Class Form_Kopiuj
     Private Sub Form_Kopiuj_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         _load = True
-        AddHandler DGV_Lista_INW.DataBindingComplete, AddressOf DGV_Wlasny_Styl_Wierszy
         Odswiez_DGV_Lista_INW()
         DGV_Lista_INW.ClearSelection()
         _load = False
@@ -25,6 +24,7 @@ Public Class Form_Kopiuj
         TSMI_Poczta.Visible = False
         TSL_Status.Visible = True
         TSL_Status.Text = ""
+        AddHandler DGV_Lista_INW.DataBindingComplete, AddressOf DGV_Wlasny_Styl_Wierszy
 
 
 

@@ -20,6 +20,14 @@ Module Module1
     Public _Lista_Osob_ID As Int32 = -1
     Public _Lista_Kolektorow_ID As Int32 = -1
     Public _Lista_Stref_ID As Int32 = -1
+    Public _Lista_Master_ID As Int32 = -1
+
+    Public _status As New JK_Progres
+
+    Public ComboBox_Kolektor_Text As String = ""
+    Public ComboBox_Strefa_Text As String = ""
+    Public ComboBox_Osoba_Text As String = ""
+    Public _Liczba_wygenerowanych_stref As Int32 = 0
 
     ''' <summary>
     ''' Gives each bound row its own copy of its style. Under Mono the rows made from a RowTemplate
@@ -30,14 +38,6 @@ Module Module1
             wiersz.DefaultCellStyle = New DataGridViewCellStyle(wiersz.DefaultCellStyle)
         Next
     End Sub
-    Public _Lista_Master_ID As Int32 = -1
-
-    Public _status As New JK_Progres
-
-    Public ComboBox_Kolektor_Text As String = ""
-    Public ComboBox_Strefa_Text As String = ""
-    Public ComboBox_Osoba_Text As String = ""
-    Public _Liczba_wygenerowanych_stref As Int32 = 0
 
     Public Sub Tabele()
         Dim MyReader As New IO.StreamReader(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "sql.txt")
