@@ -99,6 +99,7 @@ Partial Public Class Form1
                 ' ShowDialog blocks until the import window closes, so the master grid reloads
                 ' only after that import has finished.
                 Nowe_okno.ShowDialog(Me)
+                Nowe_okno.Dispose()
                 Odswiez_DGV_Master(Me)
             Case 6 'inwentaryzacja
                 ' Scans are imported first so the refreshed grid includes them.

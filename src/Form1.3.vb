@@ -145,10 +145,14 @@ Partial Public Class Form1
                         Next
                     Catch ex As Exception
                         Dim temp_data As Object = ""
+                        ' If any step throws, the error is shown and nothing is copied; Finally
+                        ' still closes the connection.
+                        _status.Label.Text = staryTextProgresu
+                        JK_Progres_Ukryj(_status)
+                        Komunikat("Czerwone", "ICO_Uwaga", "Błąd", "Baza master dla kolektora nie została zapisana!||" & Komunikat_Podziel(ex.Message, "|"), "", "ICO_OK", "", "", True)
+                        Exit Sub
                     Finally
-                        ' If any step throws, the remaining rows are skipped and the copy below
-                        ' still runs with whatever was inserted. Closing here releases the .sdf
-                        ' file before FileCopy reads it.
+                        ' Closing here releases the .sdf file before FileCopy reads it.
                         conn.Close()
                     End Try
                     ' The target name is fixed, so each database export replaces the previous copy

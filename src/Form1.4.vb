@@ -257,7 +257,7 @@ Partial Public Class Form1
 
 #Region "Inwentaryzacja"
     Private Sub DGV_Inwent_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGV_Inwent.CellClick
-        If e.ColumnIndex = DGV_Inwent.Columns("DGV_Inwent_Check").Index Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = DGV_Inwent.Columns("DGV_Inwent_Check").Index Then
             ' The tick box is toggled by hand on a click in this column, rather than left to the
             ' grid's own editing.
             DGV_Inwent.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Not DGV_Inwent.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
@@ -330,7 +330,7 @@ Partial Public Class Form1
 
 #Region "Strefy"
     Private Sub DGV_Lista_Stref_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGV_Lista_Stref.CellClick
-        If e.ColumnIndex = DGV_Lista_Stref.Columns("DGV_Lista_Stref_Check").Index Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = DGV_Lista_Stref.Columns("DGV_Lista_Stref_Check").Index Then
             DGV_Lista_Stref.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Not DGV_Lista_Stref.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
         End If
     End Sub
@@ -350,7 +350,7 @@ Partial Public Class Form1
 
 #Region "Master"
     Private Sub DGV_Master_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGV_Master.CellClick
-        If e.ColumnIndex = DGV_Master.Columns("DGV_Master_Check").Index Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = DGV_Master.Columns("DGV_Master_Check").Index Then
             DGV_Master.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Not DGV_Master.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
         End If
     End Sub

@@ -119,11 +119,11 @@ Public Class Form_INWE
             _INWM_ID = TM.Rows(0).Item("INWM_ID")
         End If
 
-        Opis = Opis.Replace("'", "''").Replace("""", """""")
+        Opis = Opis.Replace("'", "''")
         ' Decimal commas become dots for the SQL literal, e.g. 12,5 is written as 12.5. The hidden
         ' price is still saved: 0 for a new entry, otherwise the edited row's value.
         Tabela_Insert("INWE", "INWE_INW_Kod, INWE_KOD1, INWE_Nazwa, INWE_Ilosc, INWE_Cena, INWE_Strefa, INWE_Strefa2, INWE_Kolektor, INWE_Osoba, INWE_Archiwalny, INWE__INWM_ID,INWE_czas,INWE_kr_kod ,INWE_Skan_Po", "" _
-                      & _Lista_Inw_KOD & ",'" & TextBox_EAN.Text.Replace("'", "''") _
+                      & _Lista_Inw_KOD & ",'" & TextBox_EAN.Text.Trim.Replace("'", "''") _
                       & "','" & Opis _
                       & "'," & (NumericUpDown_Ilosc.Value).ToString.Replace(",", ".") _
                       & "," & (NumericUpDown_Cena.Value).ToString.Replace(",", ".") _

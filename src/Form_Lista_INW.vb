@@ -169,9 +169,12 @@ Public Class Form_Lista_INW
                 End If
             End If
 
+            ' A firm picked from the list is shown with its address, and only its name is saved.
+            Dim Firma As String = ComboBox_Firma.Text
+            If ComboBox_Firma.SelectedIndex >= 0 AndAlso Firma = ComboBox_Firma.GetItemText(ComboBox_Firma.SelectedItem) Then Firma = Tabela_Select("RTRIM(INW_Firma) AS INW_Firma", "INW", "INW_ID = " & ComboBox_Firma.SelectedValue, "", False).Rows(0).Item("INW_Firma")
             ' Quotes in the text fields are doubled for the SQL literal. Dates keep only the day,
             ' so the time of day is dropped.
-            Tabela_Insert("INW", "INW_Kod, INW_Firma, INW_Adres,INW_Adres1,INW_Adres2,INW_Adres3, INW_DataRozp, INW_STATUS, INW_DataZak, INW_Archiwalny", "" & Numer_Inwentaryzacji & ",'" & Replace(ComboBox_Firma.Text, "'", "''") & "','" & Replace(TextBox_Adres.Text, "'", "''") & "','" & Replace(TextBox_Adres1.Text, "'", "''") & "','" & Replace(TextBox_Adres2.Text, "'", "''") & "','" & Replace(TextBox_Adres3.Text, "'", "''") & "','" & Format(DateTimePicker_Rozpoczecia.Value, "yyyy-MM-dd") & "','" & ComboBox_Status.Text & "','" & Format(DateTimePicker_Zakonczenie.Value, "yyyy-MM-dd") & "', 0", "INW_ID", "INW_ID", False)
+            Tabela_Insert("INW", "INW_Kod, INW_Firma, INW_Adres,INW_Adres1,INW_Adres2,INW_Adres3, INW_DataRozp, INW_STATUS, INW_DataZak, INW_Archiwalny", "" & Numer_Inwentaryzacji & ",'" & Replace(Firma, "'", "''") & "','" & Replace(TextBox_Adres.Text, "'", "''") & "','" & Replace(TextBox_Adres1.Text, "'", "''") & "','" & Replace(TextBox_Adres2.Text, "'", "''") & "','" & Replace(TextBox_Adres3.Text, "'", "''") & "','" & Format(DateTimePicker_Rozpoczecia.Value, "yyyy-MM-dd") & "','" & ComboBox_Status.Text & "','" & Format(DateTimePicker_Zakonczenie.Value, "yyyy-MM-dd") & "', 0", "INW_ID", "INW_ID", False)
         End If
         ' OK tells the caller that a row was written.
         Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -57,18 +57,20 @@ Public Class Form_Master
 
     Private Sub Button_Zapisz_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Zapisz.Click
         Dim id As Integer
-        If _czy_Nowy_Master = False Then
-            ' The old row is only flagged as archived, not deleted. Load reads only rows with
-            ' INWM_Archiwalny=0, so from now on the new row is the one that gets edited.
-            If _Lista_Master_ID > 0 Then Tabela_WykonajPolecenie("Update INWM set INWM_Archiwalny =1 WHERE INWM_ID = " & _Lista_Master_ID, False)
-        End If
 
         ' Apostrophes are doubled to keep the SQL string literals intact. A comma decimal
         ' separator is turned into a dot, so 12,500 becomes 12.500. Dates go in as yyyy-MM-dd.
-        ' pom11 and pom22 carry the IDs over from the loaded row.
+        ' pom11 and pom22 carry the IDs over from the loaded row; a row without INWM__ID keeps NULL.
         id = Tabela_Insert("INWM", _
                             " INWM_INW_Kod, INWM_KOD1, INWM_KOD2, INWM_Nazwa, INWM_Ilosc, INWM_Cena, INWM_Archiwalny, INWM_DATA , INWM_DATWZ  ,INWM__ID ,INWM__ID_TOWARU", _
-                            "" & _Lista_Inw_KOD & ",'" & TextBox_EAN.Text.Replace("'", "''") & "','" & TextBox_EAN_dodatkowe.Text.Replace("'", "''") & "','" & TextBox_Nazwa.Text.Replace("'", "''") & "'," & NumericUpDown_Ilosc.Value.ToString.Replace(",", ".") & "," & NumericUpDown_Cena.Value.ToString.Replace(",", ".") & ",0,'" & Format(DateTimePicker1.Value, "yyyy-MM-dd") & "','" & Format(DateTimePicker2.Value, "yyyy-MM-dd") & "'," & pom11 & ",N'" & pom22.ToString.Replace("'", "''") & "'", "INWM_ID", "INWM_ID", False)
+                            "" & _Lista_Inw_KOD & ",'" & TextBox_EAN.Text.Replace("'", "''") & "','" & TextBox_EAN_dodatkowe.Text.Replace("'", "''") & "','" & TextBox_Nazwa.Text.Replace("'", "''") & "'," & NumericUpDown_Ilosc.Value.ToString.Replace(",", ".") & "," & NumericUpDown_Cena.Value.ToString.Replace(",", ".") & ",0,'" & Format(DateTimePicker1.Value, "yyyy-MM-dd") & "','" & Format(DateTimePicker2.Value, "yyyy-MM-dd") & "'," & IIf(IsDBNull(pom11), "NULL", pom11) & ",N'" & pom22.ToString.Replace("'", "''") & "'", "INWM_ID", "INWM_ID", False)
+
+        If _czy_Nowy_Master = False Then
+            ' The old row is only flagged as archived, not deleted, once its new row is written.
+            ' Load reads only rows with INWM_Archiwalny=0, so from now on the new row is the one
+            ' that gets edited.
+            If _Lista_Master_ID > 0 Then Tabela_WykonajPolecenie("Update INWM set INWM_Archiwalny =1 WHERE INWM_ID = " & _Lista_Master_ID, False)
+        End If
 
         ' Counted entries still point at the old record's ID. They are moved to the new ID here,
         ' so this must run after the insert has returned that ID.

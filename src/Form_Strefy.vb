@@ -46,6 +46,10 @@ Public Class Form_Strefy
     End Sub
 
     Private Sub Button_Zapisz_Click(sender As System.Object, e As System.EventArgs) Handles Button_Zapisz.Click
+        If Not IsNumeric(TextBox_od.Text) Or Not IsNumeric(TextBox_do.Text) Then
+            Komunikat("Czerwone", "ICO_Uwaga", "Błąd", "Podaj numer od i numer do!", "", "ICO_OK", "", "", True)
+            Exit Sub
+        End If
         If Val(TextBox_od.Text) > Val(TextBox_do.Text) Then
             Komunikat("Czerwone", "ICO_Uwaga", "Błąd", "Numer do nie może być mniejszy niż numer od!", "", "ICO_OK", "", "", True)
             Exit Sub

@@ -39,10 +39,24 @@ Module Module1
         Next
     End Sub
 
+    ''' <summary>
+    ''' Gives back the zone filter expression once it holds only the @@ markers, numbers, texts in
+    ''' apostrophes, comparisons, brackets, commas and AND, OR, NOT, LIKE, IN, IS, NULL or BETWEEN.
+    ''' Anything else throws, and the caller shows it as a filter error, so no other SQL reaches
+    ''' the query.
+    ''' </summary>
+    Public Function Wyrazenie_Filtru_Stref(ByVal _Tekst As String) As String
+        If Not System.Text.RegularExpressions.Regex.IsMatch(_Tekst, "^(?>\s*(?>@@KOD|@@OD|@@DO|@@SZTUK|-?\d+(\.\d+)?|'[^']*'|<>|!=|<=|>=|[=<>(),]|(AND|OR|NOT|LIKE|IN|IS|NULL|BETWEEN)\b))*\s*$") Then
+            Throw New ArgumentException("Niedozwolone wyrażenie filtru: " & _Tekst)
+        End If
+        Return _Tekst
+    End Function
+
     Public Sub Tabele()
         Dim MyReader As New IO.StreamReader(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "sql.txt")
         Dim SQL1 As String = ""
         SQL1 = MyReader.ReadToEnd()
+        MyReader.Close()
         Dim SQL As String = ""
         SQL &= "IF not EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[dbo].[INW]') AND type in (N'U'))" & vbCrLf
         SQL &= "begin" & vbCrLf
@@ -56,6 +70,7 @@ Module Module1
             MyReader = New IO.StreamReader(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "sql_View_INWO.txt")
             SQL1 = ""
             SQL1 = MyReader.ReadToEnd()
+            MyReader.Close()
             Tabela_WykonajPolecenie(SQL1, False)
         End If
 
@@ -64,6 +79,7 @@ Module Module1
             MyReader = New IO.StreamReader(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "sql_View_INWE.txt")
             SQL1 = ""
             SQL1 = MyReader.ReadToEnd()
+            MyReader.Close()
             Tabela_WykonajPolecenie(SQL1, False)
         End If
 
@@ -73,6 +89,7 @@ Module Module1
             MyReader = New IO.StreamReader(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "sql_View_INWE_Kontrolny.txt")
             SQL1 = ""
             SQL1 = MyReader.ReadToEnd()
+            MyReader.Close()
             Tabela_WykonajPolecenie(SQL1, False)
         End If
         _dt = Tabela_Select("*", "sys.objects", "object_id = OBJECT_ID(N'[dbo].[View_Kontrolny1]') AND type in (N'V')", "", False)
@@ -80,6 +97,7 @@ Module Module1
             MyReader = New IO.StreamReader(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "sql_View_INWE_Kontrolny1.txt")
             SQL1 = ""
             SQL1 = MyReader.ReadToEnd()
+            MyReader.Close()
             Tabela_WykonajPolecenie(SQL1, False)
         End If
 
@@ -89,6 +107,7 @@ Module Module1
             MyReader = New IO.StreamReader(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "sql_view_inws.txt")
             SQL1 = ""
             SQL1 = MyReader.ReadToEnd()
+            MyReader.Close()
             Tabela_WykonajPolecenie(SQL1, False)
         End If
     End Sub
@@ -479,7 +498,7 @@ Module Module1
             If _Form.TextBox_Filtruj.Text.Trim <> "" Then
 
                 If InStr(_Form.TextBox_Filtruj.Text.Trim, "@@") > 0 Then
-                    SQL_Where = JK_Czy_Puste(SQL_Where, " and ", True) & " ( " & _Form.TextBox_Filtruj.Text.Trim.ToUpper.Replace("@@KOD", "INWS_KodStrefy").Replace("@@OD", "INWS_od").Replace("@@DO", "INWS_do").Replace("@@SZTUK", "ISNULL ((SELECT     TOP (1) COUNT(INWE_ID) AS Expr1" & " FROM INWE " & " WHERE (INWE_INW_Kod = INWS.INWS_INW_Kod) AND (INWS.INWS_KodStrefy = INWE_Strefa)" & " GROUP BY INWE_Strefa), 0)") & " ) "
+                    SQL_Where = JK_Czy_Puste(SQL_Where, " and ", True) & " ( " & Wyrazenie_Filtru_Stref(_Form.TextBox_Filtruj.Text.Trim.ToUpper).Replace("@@KOD", "INWS_KodStrefy").Replace("@@OD", "INWS_od").Replace("@@DO", "INWS_do").Replace("@@SZTUK", "ISNULL ((SELECT     TOP (1) COUNT(INWE_ID) AS Expr1" & " FROM INWE " & " WHERE (INWE_INW_Kod = INWS.INWS_INW_Kod) AND (INWS.INWS_KodStrefy = INWE_Strefa)" & " GROUP BY INWE_Strefa), 0)") & " ) "
                 Else
                     SQL_Where = JK_Czy_Puste(SQL_Where, " and ", True) & " (  INWS_KodStrefy like '%" & _Form.TextBox_Filtruj.Text.Trim.Replace("'", "''") & "%' or INWS_Opis like '%" & _Form.TextBox_Filtruj.Text.Trim.Replace("'", "''") & "%' ) "
                 End If
@@ -532,7 +551,7 @@ Module Module1
             If _Form.TextBox_Filtruj.Text.Trim <> "" Then
 
                 If InStr(_Form.TextBox_Filtruj.Text.Trim, "@@") > 0 Then
-                    SQL_Where = JK_Czy_Puste(SQL_Where, " and ", True) & " ( " & _Form.TextBox_Filtruj.Text.Trim.ToUpper.Replace("@@KOD", "INWS_KodStrefy").Replace("@@OD", "INWS_od").Replace("@@DO", "INWS_do").Replace("@@SZTUK", "DGV_Lista_Stref_ile") & " ) "
+                    SQL_Where = JK_Czy_Puste(SQL_Where, " and ", True) & " ( " & Wyrazenie_Filtru_Stref(_Form.TextBox_Filtruj.Text.Trim.ToUpper).Replace("@@KOD", "INWS_KodStrefy").Replace("@@OD", "INWS_od").Replace("@@DO", "INWS_do").Replace("@@SZTUK", "DGV_Lista_Stref_ile") & " ) "
                 Else
                     SQL_Where = JK_Czy_Puste(SQL_Where, " and ", True) & " (  INWS_KodStrefy like '%" & _Form.TextBox_Filtruj.Text.Trim.Replace("'", "''") & "%' or INWS_Opis like '%" & _Form.TextBox_Filtruj.Text.Trim.Replace("'", "''") & "%' ) "
                 End If

@@ -236,7 +236,8 @@ Module Module_Wczytywanie
 
                                     JK_Progres_Ukryj(Module1._status)
                                     JK_Biblioteka_3_5.Komunikat("Czerwone", "ICO_Uwaga", "Błąd", ex.Message, "", "ICO_OK", "", "", True)
-
+                                    _Form.TSL_Status.Text = "Plik NIE został wczytany."
+                                    Exit Sub
                                 End Try
 
                             Case "Plik towarowy (Prima Moda)"
@@ -289,7 +290,8 @@ Module Module_Wczytywanie
 
                                     JK_Progres_Ukryj(Module1._status)
                                     JK_Biblioteka_3_5.Komunikat("Czerwone", "ICO_Uwaga", "Błąd", ex.Message, "", "ICO_OK", "", "", True)
-
+                                    _Form.TSL_Status.Text = "Plik NIE został wczytany."
+                                    Exit Sub
                                 End Try
 
                         End Select
@@ -453,7 +455,7 @@ Module Module_Wczytywanie
 
                     End If
 
-                    w_nazwa = w_nazwa.Replace("'", "''").Replace("""", """""")
+                    w_nazwa = w_nazwa.Replace("'", "''")
                     ' The sheet quantity is divided by the pack quantity and written with a dot:
                     ' 10 / 4 gives 2,5, written as 2.5. Zone and collector are fixed as 'S99999'
                     ' and 'XLS', and INWE__INWM_ID is 0 even when a master row matched.
@@ -605,8 +607,8 @@ Module Module_Wczytywanie
                             Module1._status.Label.Text = "Import pliku ofline z kolektora... (" & i & ")"
                             My.Application.DoEvents()
                             ' Each line is zone#code#quantity#kr_kod. A line with fewer than four
-                            ' fields throws, and the catch below abandons the rest of this file;
-                            ' rows already inserted stay.
+                            ' fields throws, and the catch below names the file and line and
+                            ' abandons the rest of this file; rows already inserted stay.
                             lamademenu = plik_wiersz.Split("#")
 
                             ' The key joins the same fields in the same order as the concatenation
@@ -730,7 +732,7 @@ Module Module_Wczytywanie
 
                         End While
                     Catch ex As Exception
-
+                        JK_Biblioteka_3_5.Komunikat("Czerwone", "ICO_Uwaga", "Błąd", Plik & "||" & plik_wiersz & "||" & ex.Message, "", "ICO_OK", "", "", True)
                     End Try
 
                     plik_stream.Close()

@@ -158,8 +158,9 @@ Module Module_wynikowy
         Dim sciezka_pliku As String = JK_LastChar(JK_Rejestry.Rejestr_Odczytaj("Ścieżka do folderu plików wynikowych inwentaryzacji"), "\")
         ' File names are Inw_<count>_yyyyMMdd_HHmmss. StreamWriter replaces an existing file of
         ' that name, so two exports within the same second overwrite each other.
-        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".txt")
-        Dim StreamWriter9_kontrolny As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & "_kontrolny.txt")
+        Dim czas_pliku As String = Format(Now, "yyyyMMdd_HHmmss")
+        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".txt")
+        Dim StreamWriter9_kontrolny As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & "_kontrolny.txt")
 
         ' wersja
         StreamWriter9_kontrolny.WriteLine(Form1.Text)
@@ -348,7 +349,7 @@ Module Module_wynikowy
         _status.Label.Text = st_zap_tmp
         Call JK_Progres_Ukryj(_status)
         Call Odswiez_DGV_Inwent(Form1)
-        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".txt", "", "ICO_OK", "", "", True)
+        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".txt", "", "ICO_OK", "", "", True)
 
     End Sub
 
@@ -369,7 +370,8 @@ Module Module_wynikowy
         Dim dt As DataTable
         Dim i As DataRow
         Dim sciezka_pliku As String = JK_LastChar(JK_Rejestry.Rejestr_Odczytaj("Ścieżka do folderu plików wynikowych inwentaryzacji"), "\")
-        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".fpp")
+        Dim czas_pliku As String = Format(Now, "yyyyMMdd_HHmmss")
+        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".fpp")
         dt = Tabela_Select("INWE_KOD1, SUM(INWE_Ilosc) AS INWE_Ilosc", "INWE", "(NOT (INWE_Archiwalny = 1)) AND (INWE_INW_Kod = " & _Lista_Inw_KOD & ") GROUP BY INWE_KOD1, INWE_INW_Kod", "", False)
 
         For Each i In dt.Rows
@@ -392,7 +394,7 @@ Module Module_wynikowy
         _status.Label.Text = st_zap_tmp
         Call JK_Progres_Ukryj(_status)
         Call Odswiez_DGV_Inwent(Form1)
-        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".fpp", "", "ICO_OK", "", "", True)
+        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".fpp", "", "ICO_OK", "", "", True)
 
     End Sub
 
@@ -410,14 +412,16 @@ Module Module_wynikowy
         Dim dt As DataTable
         Dim i As DataRow
         Dim sciezka_pliku As String = JK_LastChar(JK_Rejestry.Rejestr_Odczytaj("Ścieżka do folderu plików wynikowych inwentaryzacji"), "\")
-        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".txt")
+        Dim czas_pliku As String = Format(Now, "yyyyMMdd_HHmmss")
+        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".txt")
 
         ' The right join from INWM lists every master code of the count, with a scan of 0 when
-        ' never scanned. Scanned codes missing from the master are not exported. MIN takes the
-        ' smallest quantity when a code has several master rows.
-        moj_select = "isnull(SUM(INWE.INWE_Ilosc),0) AS INWE_Ilosc, MIN(INWM.INWM__ID_TOWARU_wynik) AS INWM__ID_TOWARU_wynik, INWM.INWM_KOD1, MIN(INWM.INWM_Ilosc) AS INWM_Ilosc"
-        moj_from = "INWE RIGHT OUTER JOIN INWM ON INWE.INWE_INW_Kod = INWM.INWM_INW_Kod AND INWE.INWE_KOD1 = INWM.INWM_KOD1"
-        ' INWE_Archiwalny IS NULL keeps the master codes that have no scan row at all after the
+        ' never scanned or when all its scans are deleted. Scanned codes missing from the master
+        ' are not exported. MIN takes the smallest quantity when a code has several master rows,
+        ' and the scan sum, repeated once per master row by the join, is divided by their count.
+        moj_select = "isnull(SUM(INWE.INWE_Ilosc),0) / COUNT(DISTINCT INWM.INWM_ID) AS INWE_Ilosc, MIN(INWM.INWM__ID_TOWARU_wynik) AS INWM__ID_TOWARU_wynik, INWM.INWM_KOD1, MIN(INWM.INWM_Ilosc) AS INWM_Ilosc"
+        moj_from = "INWE RIGHT OUTER JOIN INWM ON INWE.INWE_INW_Kod = INWM.INWM_INW_Kod AND INWE.INWE_KOD1 = INWM.INWM_KOD1 AND INWE.INWE_Archiwalny = 0"
+        ' INWE_Archiwalny IS NULL keeps the master codes that have no active scan row after the
         ' outer join.
         moj_where = "(INWM.INWM_INW_Kod = " & _Lista_Inw_KOD & ") AND (NOT (INWM.INWM_Archiwalny = 1)) AND (INWE.INWE_Archiwalny IS NULL OR INWE.INWE_Archiwalny = 0) GROUP BY INWM.INWM_KOD1"
         dt = Tabela_Select(moj_select, moj_from, moj_where, "", False)
@@ -446,7 +450,7 @@ Module Module_wynikowy
         _status.Label.Text = st_zap_tmp
         Call JK_Progres_Ukryj(_status)
         Call Odswiez_DGV_Inwent(Form1)
-        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".txt", "", "ICO_OK", "", "", True)
+        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".txt", "", "ICO_OK", "", "", True)
 
     End Sub
 
@@ -468,10 +472,11 @@ Module Module_wynikowy
         Dim dt As DataTable
         Dim i As DataRow
         Dim sciezka_pliku As String = JK_LastChar(JK_Rejestry.Rejestr_Odczytaj("Ścieżka do folderu plików wynikowych inwentaryzacji"), "\")
-        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".txt")
+        Dim czas_pliku As String = Format(Now, "yyyyMMdd_HHmmss")
+        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".txt")
 
-        moj_select = "isnull(SUM(INWE.INWE_Ilosc),0) AS INWE_Ilosc, MIN(INWM.INWM__ID_TOWARU_wynik) AS INWM__ID_TOWARU_wynik, INWM.INWM_KOD1, MIN(INWM.INWM_Ilosc) AS INWM_Ilosc"
-        moj_from = "INWE RIGHT OUTER JOIN INWM ON INWE.INWE_INW_Kod = INWM.INWM_INW_Kod AND INWE.INWE_KOD1 = INWM.INWM_KOD1"
+        moj_select = "isnull(SUM(INWE.INWE_Ilosc),0) / COUNT(DISTINCT INWM.INWM_ID) AS INWE_Ilosc, MIN(INWM.INWM__ID_TOWARU_wynik) AS INWM__ID_TOWARU_wynik, INWM.INWM_KOD1, MIN(INWM.INWM_Ilosc) AS INWM_Ilosc"
+        moj_from = "INWE RIGHT OUTER JOIN INWM ON INWE.INWE_INW_Kod = INWM.INWM_INW_Kod AND INWE.INWE_KOD1 = INWM.INWM_KOD1 AND INWE.INWE_Archiwalny = 0"
         moj_where = "(INWM.INWM_INW_Kod = " & _Lista_Inw_KOD & ") AND (NOT (INWM.INWM_Archiwalny = 1)) AND (INWE.INWE_Archiwalny IS NULL OR INWE.INWE_Archiwalny = 0) GROUP BY INWM.INWM_KOD1"
         dt = Tabela_Select(moj_select, moj_from, moj_where, "", False)
 
@@ -495,7 +500,7 @@ Module Module_wynikowy
         _status.Label.Text = st_zap_tmp
         Call JK_Progres_Ukryj(_status)
         Call Odswiez_DGV_Inwent(Form1)
-        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".txt", "", "ICO_OK", "", "", True)
+        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".txt", "", "ICO_OK", "", "", True)
 
     End Sub
 
@@ -536,8 +541,9 @@ Module Module_wynikowy
         Dim PoborIlosciDoWynikowego As Double = 0
 
         ' INWM_Ilosc_OPK falls back to 1 when no master row matches, so the remainder is then
-        ' taken as pieces unchanged. A missing master quantity counts as 0.
-        moj_select = "MIN(ISNULL(INWM.INWM_Ilosc, 0)) AS INWM_Ilosc, SUM(INWE.INWE_Ilosc) AS INWE_Ilosc, INWE.INWE_KOD2, ISNULL(MIN(INWM.INWM_Ilosc_OPK), 1)  AS INWM_Ilosc_OPK"
+        ' taken as pieces unchanged. A missing master quantity counts as 0. The scan sum, repeated
+        ' once per master row of the batch by the join, is divided by their count.
+        moj_select = "MIN(ISNULL(INWM.INWM_Ilosc, 0)) AS INWM_Ilosc, SUM(INWE.INWE_Ilosc) / ISNULL(NULLIF(COUNT(DISTINCT INWM.INWM_ID), 0), 1) AS INWE_Ilosc, INWE.INWE_KOD2, ISNULL(MIN(INWM.INWM_Ilosc_OPK), 1)  AS INWM_Ilosc_OPK"
         moj_from = "INWM RIGHT OUTER JOIN INWE ON INWM.INWM_KOD2 = INWE.INWE_KOD2 AND INWM.INWM_INW_Kod = INWE.INWE_INW_Kod AND INWM.INWM_Archiwalny = 0"
         moj_where = "(NOT (INWE.INWE_Archiwalny = 1) OR INWE.INWE_Archiwalny IS NULL) AND (INWE.INWE_INW_Kod = " & _Lista_Inw_KOD & ") AND (NOT (INWM.INWM_Archiwalny = 1) OR INWM.INWM_Archiwalny IS NULL) GROUP BY INWE.INWE_KOD2"
         w = 0
@@ -655,11 +661,12 @@ Module Module_wynikowy
         Dim dt As DataTable
         Dim i As DataRow
         Dim sciezka_pliku As String = JK_LastChar(JK_Rejestry.Rejestr_Odczytaj("Ścieżka do folderu plików wynikowych inwentaryzacji"), "\")
-        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".txt")
+        Dim czas_pliku As String = Format(Now, "yyyyMMdd_HHmmss")
+        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".txt")
 
 
         moj_select = "SUM(INWE.INWE_Ilosc) AS INWE_Ilosc, INWE.INWE_Strefa2, INWE.INWE_KOD2"
-        moj_from = "INWE LEFT OUTER JOIN INWM ON INWE.INWE_KOD1 = INWM.INWM_KOD1 AND INWE.INWE_INW_Kod = INWM.INWM_INW_Kod"
+        moj_from = "INWE LEFT OUTER JOIN (SELECT DISTINCT INWM_KOD1, INWM_INW_Kod FROM INWM) AS INWM ON INWE.INWE_KOD1 = INWM.INWM_KOD1 AND INWE.INWE_INW_Kod = INWM.INWM_INW_Kod"
         moj_where = "(NOT (INWE.INWE_Archiwalny = 1)) AND (INWE.INWE_INW_Kod = " & _Lista_Inw_KOD & ") AND (INWE.INWE_Skan_Po = N'kod1' OR INWE.INWE_Skan_Po = N'kod2') GROUP BY INWE.INWE_Strefa2, INWE.INWE_KOD2 "
         moj_group = "INWE.INWE_Strefa2, INWE.INWE_KOD2"
         dt = Tabela_Select(moj_select, moj_from, moj_where, moj_group, False)
@@ -690,13 +697,13 @@ Module Module_wynikowy
         _status.Label.Text = st_zap_tmp
         Call JK_Progres_Ukryj(_status)
         Call Odswiez_DGV_Inwent(Form1)
-        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".txt", "", "ICO_OK", "", "", True)
+        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".txt", "", "ICO_OK", "", "", True)
 
     End Sub
 
     ''' <summary>
-    ''' Writes code|scan|master name. The name is empty when the code has no master row, and a code
-    ''' whose master rows carry different names gives one line per name.
+    ''' Writes code|scan|master name. The name is empty when the code has no active master row,
+    ''' and a code whose active master rows carry different names gives one line per name.
     ''' </summary>
     Sub zapisz_wynikowy_Piotr_i_Pawel()
 
@@ -712,10 +719,11 @@ Module Module_wynikowy
         Dim dt As DataTable
         Dim i As DataRow
         Dim sciezka_pliku As String = JK_LastChar(JK_Rejestry.Rejestr_Odczytaj("Ścieżka do folderu plików wynikowych inwentaryzacji"), "\")
-        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".txt")
+        Dim czas_pliku As String = Format(Now, "yyyyMMdd_HHmmss")
+        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".txt")
 
 
-        dt = Tabela_Select("INWE_KOD1, SUM(INWE_Ilosc) AS INWE_Ilosc , isnull( INWM.INWM_Nazwa , '') as INWM_Nazwa", "INWE LEFT OUTER JOIN INWM ON INWE.INWE_KOD1 = INWM.INWM_KOD1 AND INWE.INWE_INW_Kod = INWM.INWM_INW_Kod", _
+        dt = Tabela_Select("INWE_KOD1, SUM(INWE_Ilosc) AS INWE_Ilosc , isnull( INWM.INWM_Nazwa , '') as INWM_Nazwa", "INWE LEFT OUTER JOIN (SELECT DISTINCT INWM_KOD1, INWM_INW_Kod, INWM_Nazwa FROM INWM WHERE INWM_Archiwalny = 0) AS INWM ON INWE.INWE_KOD1 = INWM.INWM_KOD1 AND INWE.INWE_INW_Kod = INWM.INWM_INW_Kod", _
                            "(NOT (INWE_Archiwalny = 1)) AND (INWE_INW_Kod = " & _Lista_Inw_KOD & ") GROUP BY INWE.INWE_KOD1, INWE.INWE_INW_Kod, INWM.INWM_Nazwa", "", False)
         licz1 = 0
         licz2 = 0
@@ -746,7 +754,7 @@ Module Module_wynikowy
         _status.Label.Text = st_zap_tmp
         Call JK_Progres_Ukryj(_status)
         Call Odswiez_DGV_Inwent(Form1)
-        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".txt", "", "ICO_OK", "", "", True)
+        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".txt", "", "ICO_OK", "", "", True)
 
     End Sub
 
@@ -767,10 +775,11 @@ Module Module_wynikowy
         Dim dta As DataTable
         Dim i As DataRow
         Dim sciezka_pliku As String = JK_LastChar(JK_Rejestry.Rejestr_Odczytaj("Ścieżka do folderu plików wynikowych inwentaryzacji"), "\")
-        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".txt")
+        Dim czas_pliku As String = Format(Now, "yyyyMMdd_HHmmss")
+        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".txt")
 
-        moj_select = "isnull(SUM(INWE.INWE_Ilosc),0) AS INWE_Ilosc, MIN(INWM.INWM__ID_TOWARU_wynik) AS INWM__ID_TOWARU_wynik, INWM.INWM_KOD1, MIN(INWM.INWM_Ilosc) AS INWM_Ilosc"
-        moj_from = "INWE RIGHT OUTER JOIN INWM ON INWE.INWE_INW_Kod = INWM.INWM_INW_Kod AND INWE.INWE_KOD1 = INWM.INWM_KOD1"
+        moj_select = "isnull(SUM(INWE.INWE_Ilosc),0) / COUNT(DISTINCT INWM.INWM_ID) AS INWE_Ilosc, MIN(INWM.INWM__ID_TOWARU_wynik) AS INWM__ID_TOWARU_wynik, INWM.INWM_KOD1, MIN(INWM.INWM_Ilosc) AS INWM_Ilosc"
+        moj_from = "INWE RIGHT OUTER JOIN INWM ON INWE.INWE_INW_Kod = INWM.INWM_INW_Kod AND INWE.INWE_KOD1 = INWM.INWM_KOD1 AND INWE.INWE_Archiwalny = 0"
         ' HAVING drops the codes where both master and scan are 0. Every other master code is
         ' exported, unscanned ones with 0.
         moj_where = "(INWM.INWM_INW_Kod = " & _Lista_Inw_KOD & ") AND (NOT (INWM.INWM_Archiwalny = 1)) AND (INWE.INWE_Archiwalny IS NULL OR INWE.INWE_Archiwalny = 0) " & _
@@ -800,7 +809,7 @@ Module Module_wynikowy
         _status.Label.Text = st_zap_tmp
         Call JK_Progres_Ukryj(_status)
         Call Odswiez_DGV_Inwent(Form1)
-        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".txt", "", "ICO_OK", "", "", True)
+        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".txt", "", "ICO_OK", "", "", True)
 
     End Sub
 
@@ -819,8 +828,9 @@ Module Module_wynikowy
         Dim a As String = ""
         Dim a_kontrolny As String = ""
         Dim sciezka_pliku As String = JK_LastChar(JK_Rejestry.Rejestr_Odczytaj("Ścieżka do folderu plików wynikowych inwentaryzacji"), "\")
-        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".txt")
-        Dim StreamWriter9_kontrolny As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & "_kontrolny.txt")
+        Dim czas_pliku As String = Format(Now, "yyyyMMdd_HHmmss")
+        Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".txt")
+        Dim StreamWriter9_kontrolny As New System.IO.StreamWriter(sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & "_kontrolny.txt")
 
         ' wersja
         StreamWriter9_kontrolny.WriteLine(Form1.Text)
@@ -940,7 +950,7 @@ Module Module_wynikowy
         _status.Label.Text = st_zap_tmp
         Call JK_Progres_Ukryj(_status)
         Call Odswiez_DGV_Inwent(Form1)
-        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".txt", "", "ICO_OK", "", "", True)
+        Call Form_Komunikat_Module.Komunikat("Zielone", "ICO_Informacja", "Uwaga!", "Plik został zapisany w:||" & sciezka_pliku & "Inw_" & _Lista_Inw_KOD & "_" & czas_pliku & ".txt", "", "ICO_OK", "", "", True)
 
     End Sub
 
@@ -963,7 +973,7 @@ Module Module_wynikowy
         Dim sciezka_pliku_STRING As String = "Inw_" & _Lista_Inw_KOD & "_" & Format(Now, "yyyyMMdd_HHmmss") & ".csv"
         Dim StreamWriter9 As New System.IO.StreamWriter(sciezka_pliku & sciezka_pliku_STRING)
 
-        dt = Tabela_Select("INWE_KOD1, SUM(INWE_Ilosc) AS INWE_Ilosc , isnull( INWM.INWM_Nazwa , '') as INWM_Nazwa", "INWE LEFT OUTER JOIN INWM ON INWE.INWE_KOD1 = INWM.INWM_KOD1 AND INWE.INWE_INW_Kod = INWM.INWM_INW_Kod", _
+        dt = Tabela_Select("INWE_KOD1, SUM(INWE_Ilosc) AS INWE_Ilosc , isnull( INWM.INWM_Nazwa , '') as INWM_Nazwa", "INWE LEFT OUTER JOIN (SELECT DISTINCT INWM_KOD1, INWM_INW_Kod, INWM_Nazwa FROM INWM WHERE INWM_Archiwalny = 0) AS INWM ON INWE.INWE_KOD1 = INWM.INWM_KOD1 AND INWE.INWE_INW_Kod = INWM.INWM_INW_Kod", _
                            "(NOT (INWE_Archiwalny = 1)) AND (INWE_INW_Kod = " & _Lista_Inw_KOD & ") GROUP BY INWE.INWE_KOD1, INWE.INWE_INW_Kod, INWM.INWM_Nazwa", "", False)
         licz1 = 0
         licz2 = 0

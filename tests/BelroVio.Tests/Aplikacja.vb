@@ -174,6 +174,11 @@ Public Module Aplikacja
         Return UI(Function() dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(nazwa).Value)).ToList)
     End Function
 
+    ''' <summary>A click on a cell, as the grid reports it to its handlers.</summary>
+    Public Sub Klik_Komorke(ByVal dgv As DataGridView, ByVal kolumna As String, ByVal wiersz As Integer)
+        UI(Sub() GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dgv, {New DataGridViewCellEventArgs(dgv.Columns(kolumna).Index, wiersz)}))
+    End Sub
+
     ''' <summary>Makes row i of the grid the current one, as a user's click.</summary>
     Public Sub Zaznacz(ByVal dgv As DataGridView, ByVal i As Integer)
         UI(Sub() dgv.CurrentCell = dgv.Rows(i).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible))

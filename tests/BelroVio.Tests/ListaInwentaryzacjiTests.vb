@@ -48,6 +48,15 @@ Public Class ListaInwentaryzacjiTests
         Assert.Equal(najwyzszy + 1, CInt(dodana.Rows(0)("INW_Kod")))
         Assert.Equal("Nowa (nie rozpoczęta)", dodana.Rows(0)("INW_STATUS"))
         Assert.Contains("Dodana Firma", Kolumna(Form1.DGV_Lista_INW, "DGV_Lista_INW_Firma"))
+
+        c = Zacznij(Sub() Form1.Button_Dodaj.PerformClick())
+        okno = Otwarte(Of Form_Lista_INW)()
+        UI(Sub()
+               okno.ComboBox_Firma.SelectedIndex = okno.ComboBox_Firma.FindString("Dodana Firma (Długa 1")
+               okno.Button_Zapisz.PerformClick()
+           End Sub)
+        c.Czekaj()
+        Assert.Equal(2, Tabela("INW_Kod", "INW", "INW_Firma = 'Dodana Firma'").Rows.Count)
     End Sub
 
     Private Sub Edytuj(ByVal status As String)

@@ -122,6 +122,12 @@ Public Class MasterTests
         Zapisz_Towar(Form1.Button_Dodaj, "6002", "Nowy towar", 5)
         Assert.Equal({"6001", "6002"}, Kody())
         Assert.Equal(nowy("INWM_ID"), Tabela("INWE__INWM_ID", "INWE", "INWE_INW_Kod = " & kod).Rows(0)(0))
+
+        UI(Sub() Tabela_Insert("INWM", "INWM_INW_Kod, INWM_KOD1, INWM_Nazwa", kod & ",'6003','Bez numeru'", "INWM_ID", "INWM_ID", False))
+        Klik(Form1.Button_Odswiez)
+        Zaznacz(Form1.DGV_Master, Kody.IndexOf("6003"))
+        Zapisz_Towar(Form1.Button_Edytuj, "6003", "Bez numeru poprawiony", 2)
+        Assert.Equal("Bez numeru poprawiony", Tabela("INWM_Nazwa", "INWM", "INWM_KOD1 = '6003' and INWM_Archiwalny = 0").Rows.Cast(Of DataRow).Single()(0))
     End Sub
 
     <Fact>
@@ -134,10 +140,8 @@ Public Class MasterTests
         Zaznacz(Form1.DGV_Master, 0)
         Klik(Form1.Button_Usun)
         Assert.Equal({"7002", "7003", "7004"}, Kody())
-        UI(Sub()
-               Form1.DGV_Master.Rows(0).Cells("DGV_Master_Check").Value = True
-               Form1.TSMI_UsunOpcjeZaznaczone.PerformClick()
-           End Sub)
+        Klik_Komorke(Form1.DGV_Master, "DGV_Master_Check", 0)
+        UI(Sub() Form1.TSMI_UsunOpcjeZaznaczone.PerformClick())
         Assert.Equal({"7003", "7004"}, Kody())
         Zaznacz(Form1.DGV_Master, 0)
         UI(Sub() Form1.TSMI_UsunOpcjeCalkowicie.PerformClick())
@@ -168,5 +172,18 @@ Public Class MasterTests
             Call New Mono.Data.Sqlite.SqliteDataAdapter("select m_kod1, m_kod2 from master order by m_kod1", baza).Fill(dt)
             Assert.Equal({"8001|K8001", "8002|K8002"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)))
         End Using
+
+        Dim wzor = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "AppDatabase1.sdf")
+        File.Move(wzor, wzor & ".bak")
+        Try
+            c = Zacznij(Sub() Form1.Button_Eksport.PerformClick())
+            Odpowiedz(2)
+            Assert.StartsWith("Baza master dla kolektora nie została zapisana!", Odpowiedz())
+            c.Czekaj()
+        Finally
+            File.Delete(wzor)
+            File.Move(wzor & ".bak", wzor)
+        End Try
+        Assert.True(New FileInfo(Path.Combine(Katalog, "kolektory", "AppDatabase1.sdf")).Length > 0)
     End Sub
 End Class

@@ -47,6 +47,7 @@ Public Class SkanyTests
     Public Sub Skan_dodany_recznie_bierze_nazwe_z_listy_master_po_KOD1_potem_KOD2_a_edycja_go_zastepuje()
         Dim kod = Nowa_Inwentaryzacja("Skany ręczne")
         Towar(kod, "2001", "KR-2001", "1", "2026-01-01")
+        UI(Sub() Tabela_WykonajPolecenie("Update INWM set INWM_Nazwa = 'Towar ""2001""' WHERE INWM_KOD1 = '2001'", False))
         Zakladka(6)
         For Each ean In {"KR-2001", "2001", "9999"}
             Dim c = Zacznij(Sub() Form1.Button_Dodaj.PerformClick())
@@ -58,7 +59,7 @@ Public Class SkanyTests
                End Sub)
             c.Czekaj()
         Next
-        Assert.Equal({"KR-2001|Towar 2001|KR_KOD|KOD2", "2001|Towar 2001|EAN|KOD1", "9999|Brak EAN na liście master!| - | - "}, Skany(kod, "INWE_KOD1, INWE_Nazwa, INWE_kr_kod, INWE_Skan_Po"))
+        Assert.Equal({"KR-2001|Towar ""2001""|KR_KOD|KOD2", "2001|Towar ""2001""|EAN|KOD1", "9999|Brak EAN na liście master!| - | - "}, Skany(kod, "INWE_KOD1, INWE_Nazwa, INWE_kr_kod, INWE_Skan_Po"))
 
         Zaznacz(Form1.DGV_Inwent, Kolumna(Form1.DGV_Inwent, "DGV_Inwent_KOD1").IndexOf("9999"))
         Dim e = Zacznij(Sub() Form1.Button_Edytuj.PerformClick())
@@ -81,10 +82,8 @@ Public Class SkanyTests
         Zaznacz(Form1.DGV_Inwent, 0)
         Klik(Form1.Button_Usun)
         Assert.Equal({"3001", "3002", "3003"}, Skany(kod, "INWE_KOD1"))
-        UI(Sub()
-               Form1.DGV_Inwent.Rows(0).Cells("DGV_Inwent_Check").Value = True
-               Form1.TSMI_UsunOpcjeZaznaczone.PerformClick()
-           End Sub)
+        Klik_Komorke(Form1.DGV_Inwent, "DGV_Inwent_Check", 0)
+        UI(Sub() Form1.TSMI_UsunOpcjeZaznaczone.PerformClick())
         Assert.Equal({"3001", "3002"}, Skany(kod, "INWE_KOD1"))
         Zaznacz(Form1.DGV_Inwent, 0)
         UI(Sub() Form1.TSMI_UsunOpcjeCalkowicie.PerformClick())
@@ -104,6 +103,12 @@ Public Class SkanyTests
         Assert.Equal({"4001|Towar 4001|2.5|S00001|K07|NOWAK|20260301|EAN", "4001|Towar 4001|1|S00002|K07|NOWAK|20260301|EAN"},
                      Skany(kod, "INWE_KOD1, INWE_Nazwa, INWE_Ilosc, INWE_Strefa, INWE_Kolektor, INWE_Osoba, INWE_czas, INWE_kr_kod").Select(Function(s) s.Replace(",", ".")))
         Assert.Equal(2, Kolumna(Form1.DGV_Inwent, "DGV_Inwent_KOD1").Count)
+
+        Dim c = Import_Skanow(False)
+        Wybierz_Plik(Pliki.Plik("INW_" & kod & "_K07_x_NOWAK_20260302.txt", "S00003#4001#1#EAN", "S00003#4001", "S00004#4001#1#EAN"))
+        Assert.Contains("|S00003#4001|", Odpowiedz().Replace(vbCrLf, "|"))
+        c.Czekaj()
+        Assert.Equal(3, Skany(kod, "INWE_KOD1").Count)
     End Sub
 
     <Fact>
@@ -204,16 +209,16 @@ Public Class SkanyTests
     End Sub
 
     Public Shared ReadOnly Wynikowe As New TheoryData(Of String, String, String) From {
-        {"Plik RP....", "txt", "  UPDATE OR INSERT INTO BUFR (IDTOWR, IDKZAK, ILFAKT, ILEWID,ID_MAGC) VALUES (101,11,3,3.0000,1) MATCHING (IDTOWR, IDKZAK);§  UPDATE OR INSERT INTO BUFR (IDTOWR, IDKZAK, ILFAKT, ILEWID,ID_MAGC) VALUES (101,11,5.0000,3.0000,1) MATCHING (IDTOWR, IDKZAK);"},
+        {"Plik RP....", "txt", "  UPDATE OR INSERT INTO BUFR (IDTOWR, IDKZAK, ILFAKT, ILEWID,ID_MAGC) VALUES (101,11,3,3.0000,1) MATCHING (IDTOWR, IDKZAK);§  UPDATE OR INSERT INTO BUFR (IDTOWR, IDKZAK, ILFAKT, ILEWID,ID_MAGC) VALUES (101,11,2,3.0000,1) MATCHING (IDTOWR, IDKZAK);"},
         {"Plik plu.dat", "fpp", "{0}.000000,5.0000"},
         {"Plik TXT (Greenpoint)", "fpp", "{0}.000000,5.0000"},
-        {"Plik stock.txt", "txt", "77;{0};2"},
-        {"Plik stanów TXT (Etos)", "txt", "{0},2"},
-        {"Plik stanów TXT (EuroApteka)", "txt", "P{0},2,0"},
+        {"Plik stock.txt", "txt", "77;{1};-4§77;{0};2"},
+        {"Plik stanów TXT (Etos)", "txt", "{1},-4§{0},2"},
+        {"Plik stanów TXT (EuroApteka)", "txt", "P{0},2,0§P{1},-4,0"},
         {"Piotr i Paweł", "txt", "{0}|5.0000|Towar {0}"},
         {"Plik towarowy (Smyk)", "txt", "P{0};5.000;0000"},
         {"Plik towarowy (ProfiLab)", "csv", "{0};5.0000"},
-        {"Plik towarowy (Szachownica)", "txt", "{0};5"},
+        {"Plik towarowy (Szachownica)", "txt", "{1};0§{0};5"},
         {"Plik towarowy (Prima Moda)", "DAT", "{0};5"},
         {"Plik towarowy (EWTEX)", "csv", "P{0};5"}}
 
@@ -223,7 +228,14 @@ Public Class SkanyTests
         Dim kod1 = "59" & kod.ToString("0000")
         Towar(kod, kod1, "P" & kod1, "3", "2026-01-01")
         Towar(-kod, kod1, "P" & kod1, "1", "2025-01-01")
+        Towar(kod, kod1, "P" & kod1, "3", "2025-06-01")
+        Towar(kod, kod1, "P" & kod1, "3", "2024-01-01")
+        UI(Sub() Tabela_WykonajPolecenie("Update INWM set INWM_Archiwalny = 1, INWM_Nazwa = 'Stara nazwa' WHERE INWM_ID = (SELECT MAX(INWM_ID) FROM INWM)", False))
         Skan(kod, kod1, "5")
+        Dim kod2 = "58" & kod.ToString("0000")
+        Towar(kod, kod2, "P" & kod2, "4", "2026-01-01")
+        Skan(kod, kod2, "1")
+        UI(Sub() Tabela_WykonajPolecenie("Update INWE set INWE_Archiwalny = 1 WHERE INWE_KOD1 = '" & kod2 & "'", False))
         UI(Sub()
                Zapisz_INWC("Rodzaj danych MASTER", format)
                Rejestr_Zapisz("Numer sklepu CALVIRIX", "77")
@@ -233,7 +245,7 @@ Public Class SkanyTests
         Assert.StartsWith("Plik został zapisany w:", Odpowiedz())
         c.Czekaj()
         Dim plik = New DirectoryInfo(Path.Combine(Katalog, "wyniki")).GetFiles("Inw_" & kod & "_*." & rozszerzenie).Where(Function(f) Not f.Name.Contains("kontrolny")).Single
-        Dim oczekiwane = String.Format(oczekiwany, kod1).Split("§"c)
+        Dim oczekiwane = String.Format(oczekiwany, kod1, kod2).Split("§"c)
         Assert.Equal(oczekiwane, File.ReadAllLines(plik.FullName))
     End Sub
 End Class

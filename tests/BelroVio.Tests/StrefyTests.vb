@@ -36,6 +36,8 @@ Public Class StrefyTests
         Dodaj_Zakres("10", "14", "Numery zawierają się w innej strefie!")
         Assert.Equal(10, Strefy.Count)
         Dodaj_Zakres("20", "15", "Numer do nie może być mniejszy niż numer od!")
+        Dodaj_Zakres("", "15", "Podaj numer od i numer do!")
+        Assert.Equal(10, Strefy.Count)
     End Sub
 
     <Fact>
@@ -105,9 +107,9 @@ Public Class StrefyTests
                For Each w As DataGridViewRow In Form1.DGV_Lista_Stref.Rows
                    Assert.False(CBool(w.Cells("DGV_Lista_Stref_Check").Value))
                Next
-               Form1.DGV_Lista_Stref.Rows(Strefy.IndexOf("S00005")).Cells("DGV_Lista_Stref_Check").Value = True
-               Form1.TSMI_UsunOpcjeZaznaczone.PerformClick()
            End Sub)
+        Klik_Komorke(Form1.DGV_Lista_Stref, "DGV_Lista_Stref_Check", Strefy.IndexOf("S00005"))
+        UI(Sub() Form1.TSMI_UsunOpcjeZaznaczone.PerformClick())
         Assert.Equal({"S00006", "S00007"}, aktywne())
 
         UI(Sub() Form1.TSMI_UsunOpcjeWszystkie.PerformClick())
