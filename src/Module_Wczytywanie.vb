@@ -236,8 +236,9 @@ Module Module_Wczytywanie
 
                                     JK_Progres_Ukryj(Module1._status)
                                     JK_Biblioteka_3_5.Komunikat("Czerwone", "ICO_Uwaga", "Błąd", ex.Message, "", "ICO_OK", "", "", True)
-                                    _Form.TSL_Status.Text = "Plik NIE został wczytany."
-                                    Exit Sub
+                                    ' Passed on to the outer catch, which skips _blad = False, so the
+                                    ' file is reported as not loaded.
+                                    Throw
                                 End Try
 
                             Case "Plik towarowy (Prima Moda)"
@@ -290,8 +291,9 @@ Module Module_Wczytywanie
 
                                     JK_Progres_Ukryj(Module1._status)
                                     JK_Biblioteka_3_5.Komunikat("Czerwone", "ICO_Uwaga", "Błąd", ex.Message, "", "ICO_OK", "", "", True)
-                                    _Form.TSL_Status.Text = "Plik NIE został wczytany."
-                                    Exit Sub
+                                    ' Passed on to the outer catch, which skips _blad = False, so the
+                                    ' file is reported as not loaded.
+                                    Throw
                                 End Try
 
                         End Select
