@@ -2,7 +2,6 @@ Imports JK_Biblioteka_3_5
 Imports JK_Biblioteka_3_5.Module_JK_Tabele
 
 Partial Public Class Form1
-    Inherits JK_Biblioteka_3_5.Form_Pusta
 
     ''' <summary>
     ''' Only the collector, zone, staff and scan tabs have a copy action. On the other tabs, the

@@ -1,5 +1,4 @@
 Partial Class Form1
-    Inherits JK_Biblioteka_3_5.Form_Pusta
 
     Friend WithEvents Button_Drukuj_Raport2_1Kr As System.Windows.Forms.Button
     Friend WithEvents Label20 As System.Windows.Forms.Label

@@ -1,5 +1,4 @@
 Partial Class Form1
-    Inherits JK_Biblioteka_3_5.Form_Pusta
 
     Friend WithEvents TSMI_UsunOpcjePozycja As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TSMI_UsunOpcjeWszystkie As System.Windows.Forms.ToolStripMenuItem

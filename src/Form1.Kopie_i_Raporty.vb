@@ -5,7 +5,6 @@ Imports JK_Biblioteka_3_5.Module_JK_Tabele
 Imports JK_Biblioteka_3_5.Module_Form_Drukuj
 
 Partial Public Class Form1
-    Inherits JK_Biblioteka_3_5.Form_Pusta
 
     Private Sub TSMI_UsunOpcjeWszystkie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMI_UsunOpcjeWszystkie.Click
 

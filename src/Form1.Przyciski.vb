@@ -7,7 +7,6 @@ Imports JK_Biblioteka_3_5.JK_Rejestry
 Imports System.Data.SqlServerCe
 
 Partial Public Class Form1
-    Inherits JK_Biblioteka_3_5.Form_Pusta
 
     ''' <summary>
     ''' The action depends on the selected tab. Tabs 0, 2 and 3 only refresh their grid, tab 6 saves

@@ -4,7 +4,6 @@ Imports JK_Biblioteka_3_5.Module_JK_Tabele
 Imports JK_Biblioteka_3_5.JK_Rejestry
 
 Partial Public Class Form1
-    Inherits JK_Biblioteka_3_5.Form_Pusta
 
     Public _load As Boolean = True
     Public _czy_Odswiez_DGV_Lista_INW As Boolean = False

@@ -12,7 +12,6 @@ Imports System.Collections
 
 
 Partial Public Class Form1
-    Inherits JK_Biblioteka_3_5.Form_Pusta
 
 
 #Region "DGV_Master"

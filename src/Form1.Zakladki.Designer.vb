@@ -1,5 +1,4 @@
 Partial Class Form1
-    Inherits JK_Biblioteka_3_5.Form_Pusta
 
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
