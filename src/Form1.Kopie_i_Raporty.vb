@@ -185,13 +185,13 @@ Partial Public Class Form1
 #End Region
 
 #Region "DRUKOWANIE"
-    Private Sub Button_Drukuj1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport1.Click
+    Private Sub Button_Drukuj_Raport1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport1.Click
         ' Drukuj_Raport takes the report file, a Crystal Reports selection formula, the extra
         ' fields and False. Each field is a {name, value, Nothing} array.
         Drukuj_Raport("Raport1.rpt", "{INW.INW_Archiwalny}=False", "", False)
     End Sub
 
-    Private Sub Button_Drukuj2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1.Click
+    Private Sub Button_Drukuj_Raport2_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1.Click
         Dim p_J_tytul() As String = {"JK_Tytul", "Pozycje inwentaryzacji", Nothing}
         Dim p_J_pola As New ArrayList
         p_J_pola.Add(p_J_tytul)
@@ -202,20 +202,20 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub Button_Drukuj2_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1_1.Click
+    Private Sub Button_Drukuj_Raport2_1_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1_1.Click
         Dim p_J_tytul() As String = {"JK_Tytul", "Pozycje inwentaryzacji wg. stref klienta.", Nothing}
         Dim p_J_pola As New ArrayList
         p_J_pola.Add(p_J_tytul)
         Drukuj_Raport("Raport2_1_1.rpt", " (UpperCase ({INWE.INWE_Skan_Po}) = ""KOD1"" or UpperCase ({INWE.INWE_Skan_Po}) = ""KOD2"") and  {INW.INW_Archiwalny}=False and {INWE.INWE_Archiwalny}=false and totext({INW.INW_Kod})=totext(" & _Lista_Inw_KOD & ") and totext({INWE.INWE_INW_Kod})=totext(" & _Lista_Inw_KOD & ")", p_J_pola, False)
     End Sub
 
-    Private Sub Button_Drukuj2_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1_2.Click
+    Private Sub Button_Drukuj_Raport2_1_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1_2.Click
         Dim p_J_tytul() As String = {"JK_Tytul", "Pozycje inwentaryzacji wg. kodu kr.", Nothing}
         Dim p_J_pola As New ArrayList
         p_J_pola.Add(p_J_tytul)
         Drukuj_Raport("Raport2_1_2.rpt", "{INW.INW_Archiwalny}=False and {INWE.INWE_Archiwalny}=false and totext({INW.INW_Kod})=totext(" & _Lista_Inw_KOD & ") and totext({INWE.INWE_INW_Kod})=totext(" & _Lista_Inw_KOD & ")", p_J_pola, False)
     End Sub
-    Private Sub Button_Drukuj3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2.Click
+    Private Sub Button_Drukuj_Raport2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2.Click
         Dim p_J_tytul() As String = {"JK_Tytul", "Pozycje spoza listy master", Nothing}
         Dim p_J_pola As New ArrayList
         p_J_pola.Add(p_J_tytul)
@@ -236,7 +236,7 @@ Partial Public Class Form1
                       " and {INWE.INWE_Nazwa} <> 'Brak EAN na liście master!'" & _
                       " and totext({INWE.INWE_INW_Kod})=totext(" & _Lista_Inw_KOD & ")", p_J_pola, False)
     End Sub
-    Private Sub Button_Drukuj5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport31.Click
+    Private Sub Button_Drukuj_Raport31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport31.Click
 
         Dim p_J_pola As New ArrayList
         Dim p_J_tytul() As String = {"JK_Tytul", "Raport różnic inwentaryzacji " & _Lista_Inw_KOD, Nothing}
@@ -253,7 +253,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Button_Drukuj51_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport32_1.Click
+    Private Sub Button_Drukuj_Raport32_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport32_1.Click
         Dim p_J_pola As New ArrayList
         Dim p_J_tytul() As String = {"JK_Tytul", "Raport różnic inwentaryzacji " & _Lista_Inw_KOD, Nothing}
         p_J_pola.Add(p_J_tytul)
@@ -281,7 +281,7 @@ Partial Public Class Form1
         ' Lists only rows where the scanned quantity differs from the master quantity.
         Drukuj_Raport("Raport51_1.rpt", " {INWW2.INWW2_Il_Skan} <> {INWW2.INWW2_Il_Master} and  {INWM.INWM_Archiwalny}=False and {INWM.INWM_INW_Kod}=" & _Lista_Inw_KOD, p_J_pola, False)
     End Sub
-    Private Sub Button_Drukuj511_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport21_1.Click
+    Private Sub Button_Drukuj_Raport21_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport21_1.Click
         Dim p_J_tytul() As String = {"JK_Tytul", "Raport wykorzystanych stref", Nothing}
         Dim p_J_pola As New ArrayList
         p_J_pola.Add(p_J_tytul)
@@ -290,14 +290,14 @@ Partial Public Class Form1
                       " and totext({INWE.INWE_INW_Kod})=totext(" & _Lista_Inw_KOD & ")", p_J_pola, False)
 
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport22_1.Click
+    Private Sub Button_Drukuj_Raport22_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport22_1.Click
         Dim p_J_tytul() As String = {"JK_Tytul", "Raport pominiętych stref", Nothing}
         Dim p_J_pola As New ArrayList
         p_J_pola.Add(p_J_tytul)
         Drukuj_Raport("Raport22_1.rpt", "{INW.INW_Archiwalny}=False and totext({INW.INW_Kod})=totext(" & _Lista_Inw_KOD & ")", p_J_pola, False)
 
     End Sub
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport_Protokol.Click
+    Private Sub Button_Drukuj_Raport_Protokol_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport_Protokol.Click
 
         Dim p_J_pola As New ArrayList
 
@@ -341,7 +341,7 @@ Partial Public Class Form1
         Drukuj_Raport("Raport4.rpt", "{INWE.INWE_Archiwalny} = False and {INW.INW_Archiwalny}=False and totext({INW.INW_Kod})=totext(" & _Lista_Inw_KOD & ") ", p_J_pola, False)
 
     End Sub
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2x.Click
+    Private Sub Button_Drukuj_Raport2x_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2x.Click
         Dim p_J_tytul() As String = {"JK_Tytul", "Pozycje spoza listy master (v.2)", Nothing}
         Dim p_J_pola As New ArrayList
         p_J_pola.Add(p_J_tytul)

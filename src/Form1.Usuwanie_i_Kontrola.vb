@@ -251,22 +251,22 @@ Partial Public Class Form1
     ''' This is a Crystal selection formula. Wrapping both sides in totext compares the codes as
     ''' text. The stock-take code is inserted unquoted, as a bare literal.
     ''' </summary>
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_2.Click
+    Private Sub Button_Drukuj_Raport2_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_2.Click
         'Raport2_2.rpt
         Drukuj_Raport("Raport2_2.rpt", "{INW.INW_Archiwalny}=False and {INWE.INWE_Archiwalny}=false and totext({INW.INW_Kod})=totext(" & _Lista_Inw_KOD & ") and totext({INWE.INWE_INW_Kod})=totext(" & _Lista_Inw_KOD & ")")
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport_CALVIRIX_3.Click, Button_Drukuj_Raport_LPP_3.Click
+    Private Sub Button_Drukuj_Raport_CALVIRIX_3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport_CALVIRIX_3.Click, Button_Drukuj_Raport_LPP_3.Click
         Drukuj_Raport("Raport_CALVIRIX_3.rpt", "{INW.INW_Archiwalny}=False and {INWE.INWE_Archiwalny}=false and totext({INW.INW_Kod})=totext(" & _Lista_Inw_KOD & ") and totext({INWE.INWE_INW_Kod})=totext(" & _Lista_Inw_KOD & ")")
 
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport_CALVIRIX_2.Click, Button_Drukuj_Raport_LPP_2.Click
+    Private Sub Button_Drukuj_Raport_CALVIRIX_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport_CALVIRIX_2.Click, Button_Drukuj_Raport_LPP_2.Click
         Drukuj_Raport("Raport_CALVIRIX_2.rpt", "{INW.INW_Archiwalny}=False and {INWE.INWE_Archiwalny}=false and totext({INW.INW_Kod})=totext(" & _Lista_Inw_KOD & ") and totext({INWE.INWE_INW_Kod})=totext(" & _Lista_Inw_KOD & ")")
 
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1Kz.Click
+    Private Sub Button_Drukuj_Raport2_1Kz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1Kz.Click
         Dim _tabela_parametry As New ArrayList
         Dim _tabela_parametr As String()
 
@@ -277,15 +277,15 @@ Partial Public Class Form1
         Drukuj_Raport("Raport2_1Kz.rpt", "{INW.INW_Archiwalny}=False and {INWE.INWE_Archiwalny}=false and totext({INW.INW_Kod})=totext(" & _Lista_Inw_KOD & ") and totext({INWE.INWE_INW_Kod})=totext(" & _Lista_Inw_KOD & ")", _tabela_parametry)
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1Kn.Click
+    Private Sub Button_Drukuj_Raport2_1Kn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1Kn.Click
         Dim _tabela_parametry As New ArrayList
         Dim _tabela_parametr As String()
 
         _tabela_parametr = New String() {"JK_Tytul", "Kontrola stref - NIE zgodne", Nothing}
         _tabela_parametry.Add(_tabela_parametr)
 
-        ' Raport2_1Kn.rpt is also printed by Button14_Click with "KB". Only this value tells the
-        ' two prints apart.
+        ' Raport2_1Kn.rpt is also printed by Button_Drukuj_Raport2_1Kn2_Click with "KB". Only this
+        ' value tells the two prints apart.
         _tabela_parametr = New String() {"Mój parametr", "KK", Nothing}
         _tabela_parametry.Add(_tabela_parametr)
 
@@ -295,7 +295,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1Kr.Click
+    Private Sub Button_Drukuj_Raport2_1Kr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1Kr.Click
         Dim _tabela_parametry As New ArrayList
         Dim _tabela_parametr As String()
 
@@ -311,7 +311,7 @@ Partial Public Class Form1
         Label20.Text = _Liczba_wygenerowanych_stref
     End Sub
 
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1Kw.Click
+    Private Sub Button_Drukuj_Raport2_1Kw_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1Kw.Click
         Dim _tabela_parametry As New ArrayList
         Dim _tabela_parametr As String()
 
@@ -336,13 +336,13 @@ Partial Public Class Form1
         Label20.Text = _Liczba_wygenerowanych_stref
     End Sub
 
-    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport6.Click
+    Private Sub Button_Drukuj_Raport6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport6.Click
         Dim _tabela_parametry As New ArrayList
         _tabela_parametry.Add(New String() {"JK_Tytul", "Raport kategorii", Nothing})
         Drukuj_Raport("Raport6.rpt", "{INW.INW_Archiwalny}=False and {INWE.INWE_Archiwalny}=false and totext({INW.INW_Kod})=totext(" & _Lista_Inw_KOD & ") and totext({INWE.INWE_INW_Kod})=totext(" & _Lista_Inw_KOD & ")", _tabela_parametry)
     End Sub
 
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1Kn2.Click
+    Private Sub Button_Drukuj_Raport2_1Kn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport2_1Kn2.Click
         Dim _tabela_parametry As New ArrayList
         Dim _tabela_parametr As String()
 
@@ -356,7 +356,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport21_1k.Click
+    Private Sub Button_Drukuj_Raport21_1k_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Drukuj_Raport21_1k.Click
         Dim _tabela_parametry As New ArrayList
         Dim _tabela_parametr As String()
 

@@ -5,7 +5,7 @@ Imports System.Globalization
 Public Class Form_Import_SDF
     Private pom_kliki As DataTable
 
-    Private Sub Form_Import_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub Form_Import_SDF_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         ComboBox_Kolektor.DataSource = Tabela_Select("INWK_Numer", "INWK", "INWK_INW_Kod = " & _Lista_Inw_KOD & " and INWK_Archiwalny=0", "INWK_Numer", False)
         ComboBox_Kolektor.DisplayMember = "INWK_Numer"
         ComboBox_Kolektor.SelectedIndex = -1
