@@ -814,7 +814,7 @@ Module Module_wynikowy
     End Sub
 
     Sub zapisz_wynikowy_asasaas()
-        Dim StreamWriterSTEFA As String
+        Dim kod2_najnowszej_dostawy As String
         Dim DC, mindc, il_dop As Double
 
         Dim st_zap_tmp As String = _status.Label.Text
@@ -840,7 +840,7 @@ Module Module_wynikowy
 
         DC = 0
         mindc = 0
-        StreamWriterSTEFA = ""
+        kod2_najnowszej_dostawy = ""
         il_dop = 0
 
 
@@ -856,7 +856,7 @@ Module Module_wynikowy
 
             DC = 0
             mindc = 0
-            StreamWriterSTEFA = ""
+            kod2_najnowszej_dostawy = ""
             il_dop = 0
 
 
@@ -872,7 +872,7 @@ Module Module_wynikowy
                         il_dop = JK_MIN(i("INWE_Ilosc") - DC, JK_MIN(i("INWE_Ilosc"), i1("INWM_Ilosc")))
                         If mindc = 0 Then
                             mindc = il_dop
-                            StreamWriterSTEFA = i1("INWM_KOD2")
+                            kod2_najnowszej_dostawy = i1("INWM_KOD2")
                         End If
 
                         a = i1("INWM_KOD2") & ";" & Format(i("INWE_Ilosc"), "#########0.000").Replace(",", ".") & ";" & i("INWE_Strefa2")
@@ -897,7 +897,7 @@ Module Module_wynikowy
                 If (i("INWE_Ilosc") - DC) > 0 Then
 
                     If dt1.Rows.Count > 0 Then
-                        a = StreamWriterSTEFA & ";" & Format(mindc + (i("INWE_Ilosc") - DC), "#########0.000").ToString.Replace(",", ".") & ";" & i("INWE_Strefa2")
+                        a = kod2_najnowszej_dostawy & ";" & Format(mindc + (i("INWE_Ilosc") - DC), "#########0.000").ToString.Replace(",", ".") & ";" & i("INWE_Strefa2")
                         StreamWriter9.WriteLine(a)
 
                         a_kontrolny = a & " /* Dopisanie (akualizacja) do najnowszej dostawy (pierwsza dostaw: " & mindc & " dodaję: " & i("INWE_Ilosc") - DC & ") */"
