@@ -443,7 +443,7 @@ Partial Public Class Form1
             ' other tab starts unchecked.
             If IsArray(TabControl1.TabPages(TabControl1.SelectedIndex).Tag) Then
 
-                CheckBox_Archiwalne.Checked = CType(TabControl1.TabPages(TabControl1.SelectedIndex).Tag, Object)(0)
+                CheckBox_Archiwalne.Checked = TabControl1.TabPages(TabControl1.SelectedIndex).Tag(0)
 
             Else
                 CheckBox_Archiwalne.Checked = False

@@ -367,10 +367,10 @@ Partial Public Class Form1
         ' kod1 also matches. The name test must match exactly the text stored for scans with no
         ' master item. INWM_P1 and INWE_Strefa2 are compared as strings, so "51" and "0000" must
         ' match the stored text exactly.
-        Drukuj_Raport("Raport21_1k.rpt", "((UpperCase ({INWE.INWE_Skan_Po}) = " & Microsoft.VisualBasic.Chr(34) & "KOD1" & Microsoft.VisualBasic.Chr(34) & " or UpperCase ({INWE.INWE_Skan_Po}) = " & Microsoft.VisualBasic.Chr(34) & "KOD2" & Microsoft.VisualBasic.Chr(34) & ") and " & _
+        Drukuj_Raport("Raport21_1k.rpt", "((UpperCase ({INWE.INWE_Skan_Po}) = " & Chr(34) & "KOD1" & Chr(34) & " or UpperCase ({INWE.INWE_Skan_Po}) = " & Chr(34) & "KOD2" & Chr(34) & ") and " & _
             " {INW.INW_Archiwalny}=False and {INWE.INWE_Archiwalny}=false  and totext({INW.INW_Kod})=totext(" & _Lista_Inw_KOD & ") and {INWE.INWE_Nazwa} <> '" & _
-            "Brak EAN na liście master!' and totext({INWE.INWE_INW_Kod})=totext(" & _Lista_Inw_KOD & ")) and ({INWE.INWE_Skan_Po}<>" & Microsoft.VisualBasic.Chr(34) & "KK" & Microsoft.VisualBasic.Chr(34) & " and {INWE.INWE_Skan_Po}<>" & Microsoft.VisualBasic.Chr(34) & "KB" & Microsoft.VisualBasic.Chr(34) & " and ({INWM.INWM_P1} = " & Microsoft.VisualBasic.Chr(34) & "51" & Microsoft.VisualBasic.Chr(34) & " or {INWM.INWM_P1} = " & Microsoft.VisualBasic.Chr(34) & "52" & Microsoft.VisualBasic.Chr(34) & " or {INWM.INWM_P1} = " & Microsoft.VisualBasic.Chr(34) & "54" & Microsoft.VisualBasic.Chr(34) & " or {INWM.INWM_P1} = " & Microsoft.VisualBasic.Chr(34) & "55" & Microsoft.VisualBasic.Chr(34) & ") and " & _
-            " {INWE.INWE_Strefa2} = " & Microsoft.VisualBasic.Chr(34) & "0000" & Microsoft.VisualBasic.Chr(34) & ") ", _tabela_parametry)
+            "Brak EAN na liście master!' and totext({INWE.INWE_INW_Kod})=totext(" & _Lista_Inw_KOD & ")) and ({INWE.INWE_Skan_Po}<>" & Chr(34) & "KK" & Chr(34) & " and {INWE.INWE_Skan_Po}<>" & Chr(34) & "KB" & Chr(34) & " and ({INWM.INWM_P1} = " & Chr(34) & "51" & Chr(34) & " or {INWM.INWM_P1} = " & Chr(34) & "52" & Chr(34) & " or {INWM.INWM_P1} = " & Chr(34) & "54" & Chr(34) & " or {INWM.INWM_P1} = " & Chr(34) & "55" & Chr(34) & ") and " & _
+            " {INWE.INWE_Strefa2} = " & Chr(34) & "0000" & Chr(34) & ") ", _tabela_parametry)
 
     End Sub
 

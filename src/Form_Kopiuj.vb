@@ -117,7 +117,7 @@ Public Class Form_Kopiuj
 
     Private Sub DGV_Lista_INW_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles DGV_Lista_INW.Scroll
 
-        _pom_dgv = DirectCast(DGV_Lista_INW, DataGridView)
+        _pom_dgv = DGV_Lista_INW
 
         ' Each scroll turns the timer on. If the timer is already running, the 500 ms interval is
         ' not restarted.
