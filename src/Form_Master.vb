@@ -45,25 +45,26 @@ Public Class Form_Master
                 DateTimePicker1.Value = tab_temp.Rows(0)("INWM_DATA")
                 DateTimePicker2.Value = tab_temp.Rows(0)("INWM_DATWZ")
 
-                pom11 = tab_temp.Rows(0)("INWM__ID")
-                pom22 = tab_temp.Rows(0)("INWM__ID_TOWARU")
+                pom_INWM__ID = tab_temp.Rows(0)("INWM__ID")
+                pom_INWM__ID_TOWARU = tab_temp.Rows(0)("INWM__ID_TOWARU")
             End If
         End If
         _load = False
     End Sub
 
-    Dim pom11 As Object = 0
-    Dim pom22 As Object = 0
+    Dim pom_INWM__ID As Object = 0
+    Dim pom_INWM__ID_TOWARU As Object = 0
 
     Private Sub Button_Zapisz_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Zapisz.Click
         Dim id As Integer
 
         ' Apostrophes are doubled to keep the SQL string literals intact. A comma decimal
         ' separator is turned into a dot, so 12,500 becomes 12.500. Dates go in as yyyy-MM-dd.
-        ' pom11 and pom22 carry the IDs over from the loaded row; a row without INWM__ID keeps NULL.
+        ' pom_INWM__ID and pom_INWM__ID_TOWARU carry the IDs over from the loaded row; a row
+        ' without INWM__ID keeps NULL.
         id = Tabela_Insert("INWM", _
                             " INWM_INW_Kod, INWM_KOD1, INWM_KOD2, INWM_Nazwa, INWM_Ilosc, INWM_Cena, INWM_Archiwalny, INWM_DATA , INWM_DATWZ  ,INWM__ID ,INWM__ID_TOWARU", _
-                            "" & _Lista_Inw_KOD & ",'" & TextBox_EAN.Text.Replace("'", "''") & "','" & TextBox_EAN_dodatkowe.Text.Replace("'", "''") & "','" & TextBox_Nazwa.Text.Replace("'", "''") & "'," & NumericUpDown_Ilosc.Value.ToString.Replace(",", ".") & "," & NumericUpDown_Cena.Value.ToString.Replace(",", ".") & ",0,'" & Format(DateTimePicker1.Value, "yyyy-MM-dd") & "','" & Format(DateTimePicker2.Value, "yyyy-MM-dd") & "'," & IIf(IsDBNull(pom11), "NULL", pom11) & ",N'" & pom22.ToString.Replace("'", "''") & "'", "INWM_ID", "INWM_ID", False)
+                            "" & _Lista_Inw_KOD & ",'" & TextBox_EAN.Text.Replace("'", "''") & "','" & TextBox_EAN_dodatkowe.Text.Replace("'", "''") & "','" & TextBox_Nazwa.Text.Replace("'", "''") & "'," & NumericUpDown_Ilosc.Value.ToString.Replace(",", ".") & "," & NumericUpDown_Cena.Value.ToString.Replace(",", ".") & ",0,'" & Format(DateTimePicker1.Value, "yyyy-MM-dd") & "','" & Format(DateTimePicker2.Value, "yyyy-MM-dd") & "'," & IIf(IsDBNull(pom_INWM__ID), "NULL", pom_INWM__ID) & ",N'" & pom_INWM__ID_TOWARU.ToString.Replace("'", "''") & "'", "INWM_ID", "INWM_ID", False)
 
         If _czy_Nowy_Master = False Then
             ' The old row is only flagged as archived, not deleted, once its new row is written.

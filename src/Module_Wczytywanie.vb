@@ -581,7 +581,7 @@ Module Module_Wczytywanie
                     ' in a folder name shifts every index. A name with fewer than six parts makes
                     ' the first line throw, and the catch below then skips the file.
                     Dim plik_nazwa() As String = Plik.Replace(".txt", "").Split(CChar("_"))
-                    Dim lamademenu() As String
+                    Dim pola_wiersza() As String
                     Dim plik_wiersz As String = ""
 
 
@@ -611,7 +611,7 @@ Module Module_Wczytywanie
                             ' Each line is zone#code#quantity#kr_kod. A line with fewer than four
                             ' fields throws, and the catch below names the file and line and
                             ' abandons the rest of this file; rows already inserted stay.
-                            lamademenu = plik_wiersz.Split("#")
+                            pola_wiersza = plik_wiersz.Split("#")
 
                             ' The key joins the same fields in the same order as the concatenation
                             ' in the query below: collector#zone#code#quantity#person#time#kr_kod.
@@ -619,7 +619,7 @@ Module Module_Wczytywanie
                             ' "2.5" becomes "2.500" and can equal INWE_Ilosc cast to nvarchar. If
                             ' the two renderings differ, a repeated line is not recognised and is
                             ' inserted again.
-                            Dim _t As String = plik_nazwa(2) & "#" & lamademenu(0) & "#" & lamademenu(1) & "#" & Format(CDbl(lamademenu(2).ToString.Replace(".", ",")), "#######0.000").Replace(",", ".") & "#" & plik_nazwa(4) & "#" & plik_nazwa(5) & "#" & lamademenu(3)
+                            Dim _t As String = plik_nazwa(2) & "#" & pola_wiersza(0) & "#" & pola_wiersza(1) & "#" & Format(CDbl(pola_wiersza(2).ToString.Replace(".", ",")), "#######0.000").Replace(",", ".") & "#" & plik_nazwa(4) & "#" & plik_nazwa(5) & "#" & pola_wiersza(3)
 
                             ' A line counts as a repeat only on an exact match of every field. The
                             ' check covers all non-archived INWE rows, not only the current
@@ -651,9 +651,9 @@ Module Module_Wczytywanie
                                 ' latest delivery that still has stock left.
                                 Dim _s4 As String = "INWM_DATA DESC"
 
-                                dos_ilosc = lamademenu(2).ToString.Replace(".", ",")
+                                dos_ilosc = pola_wiersza(2).ToString.Replace(".", ",")
 
-                                Dim _tab_sum_ek As DataTable = Tabela_Select(_s1, _s2, _s3 & " and (INWM_KOD1 = '" + lamademenu(1).ToString.Trim.Replace("'", "''") + "')", _s4, False)
+                                Dim _tab_sum_ek As DataTable = Tabela_Select(_s1, _s2, _s3 & " and (INWM_KOD1 = '" + pola_wiersza(1).ToString.Trim.Replace("'", "''") + "')", _s4, False)
 
                                 If _tab_sum_ek.Rows.Count > 0 Then
 
@@ -668,7 +668,7 @@ Module Module_Wczytywanie
                                     _sd = CDbl(dos_ilosc)
 
 
-                                    Dim _idwe As Integer = Tabela_Insert("INWE", "INWE_INW_Kod, INWE_KOD1, INWE_Nazwa, INWE_Ilosc, INWE_Cena, INWE_Strefa, INWE_Kolektor, INWE_Osoba, INWE_Archiwalny, INWE__INWM_ID,INWE_czas , INWE_kr_kod ", Module1._Lista_Inw_KOD.ToString.Trim & ",'" & lamademenu(1).ToString.Trim.Replace("'", "''") & "','" & txt_nazwa.Replace("'", "''") & "'," & _sd.ToString.Trim.Replace(",", ".") & "," & txt_cena.ToString.Replace(",", ".") & ",'" & lamademenu(0).ToString.Trim.Replace("'", "''") & "','" & plik_nazwa(2).ToString.Trim.Replace("'", "''") & "','" & txt_osoba.Replace("'", "''") & "',0," & txt_idt & ",'" & plik_nazwa(5).ToString.Trim.Replace("'", "''") & "','" & lamademenu(3).Replace("'", "''") & "'", "INWE_ID", "INWE_ID", False)
+                                    Dim _idwe As Integer = Tabela_Insert("INWE", "INWE_INW_Kod, INWE_KOD1, INWE_Nazwa, INWE_Ilosc, INWE_Cena, INWE_Strefa, INWE_Kolektor, INWE_Osoba, INWE_Archiwalny, INWE__INWM_ID,INWE_czas , INWE_kr_kod ", Module1._Lista_Inw_KOD.ToString.Trim & ",'" & pola_wiersza(1).ToString.Trim.Replace("'", "''") & "','" & txt_nazwa.Replace("'", "''") & "'," & _sd.ToString.Trim.Replace(",", ".") & "," & txt_cena.ToString.Replace(",", ".") & ",'" & pola_wiersza(0).ToString.Trim.Replace("'", "''") & "','" & plik_nazwa(2).ToString.Trim.Replace("'", "''") & "','" & txt_osoba.Replace("'", "''") & "',0," & txt_idt & ",'" & plik_nazwa(5).ToString.Trim.Replace("'", "''") & "','" & pola_wiersza(3).Replace("'", "''") & "'", "INWE_ID", "INWE_ID", False)
 
                                     ' txt_isp keeps the INWE_ID of the first matched insert in
                                     ' this file. The summing option below adds unmatched
@@ -686,7 +686,7 @@ Module Module_Wczytywanie
                                     ' No row has stock left, so the remaining-quantity filter is
                                     ' dropped and the newest delivery with this code takes the
                                     ' scan as a possible surplus.
-                                    Dim _tab_sum_ek1 As DataTable = Tabela_Select(" top (1) " & _s1, _s2, _LS1 & " and (INWM_KOD1 = '" + lamademenu(1).ToString.Trim.Replace("'", "''") + "')", _s4, False)
+                                    Dim _tab_sum_ek1 As DataTable = Tabela_Select(" top (1) " & _s1, _s2, _LS1 & " and (INWM_KOD1 = '" + pola_wiersza(1).ToString.Trim.Replace("'", "''") + "')", _s4, False)
 
                                     If _tab_sum_ek1.Rows.Count > 0 Then
 
@@ -695,7 +695,7 @@ Module Module_Wczytywanie
                                         txt_idt = CInt(_tab_sum_ek1.Rows(0).Item("INWM_ID"))
 
                                         Tabela_WykonajPolecenie("INSERT INTO INWE (INWE_INW_Kod, INWE_KOD1, INWE_Nazwa, INWE_Ilosc, INWE_Cena, INWE_Strefa, INWE_Kolektor, INWE_Osoba, INWE_Archiwalny, INWE__INWM_ID,INWE_czas, INWE_kr_kod) " &
-                            " VALUES (" & Module1._Lista_Inw_KOD.ToString.Trim & ",'" & lamademenu(1).ToString.Trim.Replace("'", "''") & "','" & txt_nazwa.Replace("'", "''") & "'," & _ilosc.ToString.Trim.Replace(",", ".") & "," & txt_cena.ToString.Replace(",", ".") & ",'" & lamademenu(0).ToString.Trim.Replace("'", "''") & "','" & plik_nazwa(2).ToString.Trim.Replace("'", "''") & "','" & txt_osoba.Replace("'", "''") & "',0," & txt_idt & ",'" & plik_nazwa(5).ToString.Trim.Replace("'", "''") & "','" & lamademenu(3).Replace("'", "''") & "')", False)
+                            " VALUES (" & Module1._Lista_Inw_KOD.ToString.Trim & ",'" & pola_wiersza(1).ToString.Trim.Replace("'", "''") & "','" & txt_nazwa.Replace("'", "''") & "'," & _ilosc.ToString.Trim.Replace(",", ".") & "," & txt_cena.ToString.Replace(",", ".") & ",'" & pola_wiersza(0).ToString.Trim.Replace("'", "''") & "','" & plik_nazwa(2).ToString.Trim.Replace("'", "''") & "','" & txt_osoba.Replace("'", "''") & "',0," & txt_idt & ",'" & plik_nazwa(5).ToString.Trim.Replace("'", "''") & "','" & pola_wiersza(3).Replace("'", "''") & "')", False)
 
 
                                         dos_ilosc = dos_ilosc - _ilosc
@@ -712,12 +712,12 @@ Module Module_Wczytywanie
                                                 Tabela_WykonajPolecenie("UPDATE INWE set INWE_Ilosc = INWE_Ilosc + " + _ilosc.ToString.Trim.Replace(",", ".") + " where INWE_ID= " + CStr(txt_isp), False)
                                             Else
                                                 Tabela_WykonajPolecenie("INSERT INTO INWE (INWE_INW_Kod, INWE_KOD1, INWE_Nazwa, INWE_Ilosc, INWE_Cena, INWE_Strefa, INWE_Kolektor, INWE_Osoba, INWE_Archiwalny, INWE__INWM_ID,INWE_czas, INWE_kr_kod) " &
-                                " VALUES (" & Module1._Lista_Inw_KOD.ToString.Trim & ",'" & lamademenu(1).ToString.Trim.Replace("'", "''") & "','" & txt_nazwa.Replace("'", "''") & "'," & _ilosc.ToString.Trim.Replace(",", ".") & "," & 0 & ",'" & lamademenu(0).ToString.Trim.Replace("'", "''") & "','" & plik_nazwa(2).ToString.Trim.Replace("'", "''") & "','" & txt_osoba.Replace("'", "''") & "',0," & 0 & ",'" & plik_nazwa(5).ToString.Trim.Replace("'", "''") & "','" & lamademenu(3).Replace("'", "''") & "')", False)
+                                " VALUES (" & Module1._Lista_Inw_KOD.ToString.Trim & ",'" & pola_wiersza(1).ToString.Trim.Replace("'", "''") & "','" & txt_nazwa.Replace("'", "''") & "'," & _ilosc.ToString.Trim.Replace(",", ".") & "," & 0 & ",'" & pola_wiersza(0).ToString.Trim.Replace("'", "''") & "','" & plik_nazwa(2).ToString.Trim.Replace("'", "''") & "','" & txt_osoba.Replace("'", "''") & "',0," & 0 & ",'" & plik_nazwa(5).ToString.Trim.Replace("'", "''") & "','" & pola_wiersza(3).Replace("'", "''") & "')", False)
                                             End If
 
                                         Else
                                             Tabela_WykonajPolecenie("INSERT INTO INWE (INWE_INW_Kod, INWE_KOD1, INWE_Nazwa, INWE_Ilosc, INWE_Cena, INWE_Strefa, INWE_Kolektor, INWE_Osoba, INWE_Archiwalny, INWE__INWM_ID,INWE_czas, INWE_kr_kod) " &
-                            " VALUES (" & Module1._Lista_Inw_KOD.ToString.Trim & ",'" & lamademenu(1).ToString.Trim.Replace("'", "''") & "','" & txt_nazwa.Replace("'", "''") & "'," & _ilosc.ToString.Trim.Replace(",", ".") & "," & 0 & ",'" & lamademenu(0).ToString.Trim.Replace("'", "''") & "','" & plik_nazwa(2).ToString.Trim.Replace("'", "''") & "','" & txt_osoba.Replace("'", "''") & "',0," & 0 & ",'" & plik_nazwa(5).ToString.Trim.Replace("'", "''") & "','" & lamademenu(3).Replace("'", "''") & "')", False)
+                            " VALUES (" & Module1._Lista_Inw_KOD.ToString.Trim & ",'" & pola_wiersza(1).ToString.Trim.Replace("'", "''") & "','" & txt_nazwa.Replace("'", "''") & "'," & _ilosc.ToString.Trim.Replace(",", ".") & "," & 0 & ",'" & pola_wiersza(0).ToString.Trim.Replace("'", "''") & "','" & plik_nazwa(2).ToString.Trim.Replace("'", "''") & "','" & txt_osoba.Replace("'", "''") & "',0," & 0 & ",'" & plik_nazwa(5).ToString.Trim.Replace("'", "''") & "','" & pola_wiersza(3).Replace("'", "''") & "')", False)
 
                                         End If
 
