@@ -776,13 +776,13 @@ Module Module1
     End Sub
     Public Sub JK_Czy_Digital(ByRef e As KeyPressEventArgs)
 
-        If Asc(e.KeyChar) <> 9 And Asc(e.KeyChar) <> 8 And Asc(e.KeyChar) <> 13 And Asc(e.KeyChar) <> Keys.Enter Then
+        If Asc(e.KeyChar) <> Keys.Tab And Asc(e.KeyChar) <> Keys.Back And Asc(e.KeyChar) <> Keys.Enter Then
             If InStr("0123456789,. ", e.KeyChar) = 0 Then e.Handled = True
         End If
     End Sub
     Public Sub JK_Czy_Int(ByRef e As KeyPressEventArgs)
 
-        If Asc(e.KeyChar) <> 9 And Asc(e.KeyChar) <> 8 And Asc(e.KeyChar) <> 13 And Asc(e.KeyChar) <> Keys.Enter Then
+        If Asc(e.KeyChar) <> Keys.Tab And Asc(e.KeyChar) <> Keys.Back And Asc(e.KeyChar) <> Keys.Enter Then
             If InStr("0123456789", e.KeyChar) = 0 Then e.Handled = True
         End If
     End Sub
