@@ -71,11 +71,10 @@ Public Class Form_Master
             ' Load reads only rows with INWM_Archiwalny=0, so from now on the new row is the one
             ' that gets edited.
             If _Lista_Master_ID > 0 Then Tabela_WykonajPolecenie("Update INWM set INWM_Archiwalny =1 WHERE INWM_ID = " & _Lista_Master_ID, False)
+            ' Counted entries still point at the old record's ID. They are moved to the new ID
+            ' here, so this must run after the insert has returned that ID.
+            Tabela_WykonajPolecenie("Update INWE set INWE__INWM_ID = " & id & " where INWE__INWM_ID = " & _Lista_Master_ID, False)
         End If
-
-        ' Counted entries still point at the old record's ID. They are moved to the new ID here,
-        ' so this must run after the insert has returned that ID.
-        If _czy_Nowy_Master = False Then Tabela_WykonajPolecenie("Update INWE set INWE__INWM_ID = " & id & " where INWE__INWM_ID = " & _Lista_Master_ID, False)
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
